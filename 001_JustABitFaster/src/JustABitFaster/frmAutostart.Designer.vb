@@ -61,7 +61,7 @@ Partial Class frmAutostart
         Me.dgvAutostartApps.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
         DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle1.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
-        DataGridViewCellStyle1.Font = New System.Drawing.Font(My.Resources.Strings.FontRegular, 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        DataGridViewCellStyle1.Font = New System.Drawing.Font(My.Resources.FontRegular, 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         DataGridViewCellStyle1.ForeColor = System.Drawing.SystemColors.WindowText
         DataGridViewCellStyle1.Padding = New System.Windows.Forms.Padding(10)
         DataGridViewCellStyle1.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
@@ -72,7 +72,7 @@ Partial Class frmAutostart
         Me.dgvAutostartApps.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colName, Me.colPath, Me.colState, Me.colType, Me.colTypeDescription, Me.colFullPath})
         DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Window
-        DataGridViewCellStyle2.Font = New System.Drawing.Font(My.Resources.Strings.FontRegular, 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        DataGridViewCellStyle2.Font = New System.Drawing.Font(My.Resources.FontRegular, 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         DataGridViewCellStyle2.ForeColor = System.Drawing.SystemColors.ControlText
         DataGridViewCellStyle2.Padding = New System.Windows.Forms.Padding(6)
         DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
@@ -81,8 +81,8 @@ Partial Class frmAutostart
         Me.dgvAutostartApps.DefaultCellStyle = DataGridViewCellStyle2
         Me.dgvAutostartApps.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
         Me.dgvAutostartApps.EnableHeadersVisualStyles = False
-        resources.ApplyResources(Me.dgvAutostartApps, My.Resources.Strings.dgvAutostartApps)
-        Me.dgvAutostartApps.Name = My.Resources.Strings.dgvAutostartApps
+        resources.ApplyResources(Me.dgvAutostartApps, My.Resources.dgvAutostartApps)
+        Me.dgvAutostartApps.Name = My.Resources.dgvAutostartApps
         Me.dgvAutostartApps.RowHeadersVisible = False
         DataGridViewCellStyle3.Padding = New System.Windows.Forms.Padding(4)
         Me.dgvAutostartApps.RowsDefaultCellStyle = DataGridViewCellStyle3
@@ -96,110 +96,110 @@ Partial Class frmAutostart
         '
         'colName
         '
-        Me.colName.DataPropertyName = My.Resources.Strings.colName
+        Me.colName.DataPropertyName = My.Resources.colName
         Me.colName.FillWeight = 40.0!
-        resources.ApplyResources(Me.colName, My.Resources.Strings.colName1)
-        Me.colName.Name = My.Resources.Strings.colName1
+        resources.ApplyResources(Me.colName, My.Resources.colName1)
+        Me.colName.Name = My.Resources.colName1
         '
         'colPath
         '
-        Me.colPath.DataPropertyName = My.Resources.Strings.colPath
-        resources.ApplyResources(Me.colPath, My.Resources.Strings.colPath1)
-        Me.colPath.Name = My.Resources.Strings.colPath1
+        Me.colPath.DataPropertyName = My.Resources.colPath
+        resources.ApplyResources(Me.colPath, My.Resources.colPath1)
+        Me.colPath.Name = My.Resources.colPath1
         '
         'colState
         '
-        Me.colState.DataPropertyName = My.Resources.Strings.colState
+        Me.colState.DataPropertyName = My.Resources.colState
         DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.colState.DefaultCellStyle = DataGridViewCellStyle4
         Me.colState.FillWeight = 25.0!
-        resources.ApplyResources(Me.colState, My.Resources.Strings.colState1)
-        Me.colState.Name = My.Resources.Strings.colState1
+        resources.ApplyResources(Me.colState, My.Resources.colState1)
+        Me.colState.Name = My.Resources.colState1
         '
         'colType
         '
-        Me.colType.DataPropertyName = My.Resources.Strings.colType
+        Me.colType.DataPropertyName = My.Resources.colType
         Me.colType.FillWeight = 20.0!
-        resources.ApplyResources(Me.colType, My.Resources.Strings.colType1)
-        Me.colType.Name = My.Resources.Strings.colType1
+        resources.ApplyResources(Me.colType, My.Resources.colType1)
+        Me.colType.Name = My.Resources.colType1
         '
         'colTypeDescription
         '
         Me.colTypeDescription.FillWeight = 25.0!
-        resources.ApplyResources(Me.colTypeDescription, My.Resources.Strings.colTypeDescription)
-        Me.colTypeDescription.Name = My.Resources.Strings.colTypeDescription
+        resources.ApplyResources(Me.colTypeDescription, My.Resources.colTypeDescription)
+        Me.colTypeDescription.Name = My.Resources.colTypeDescription
         '
         'colFullPath
         '
-        Me.colFullPath.DataPropertyName = My.Resources.Strings.colFullPath
-        resources.ApplyResources(Me.colFullPath, My.Resources.Strings.colFullPath1)
-        Me.colFullPath.Name = My.Resources.Strings.colFullPath1
+        Me.colFullPath.DataPropertyName = My.Resources.colFullPath
+        resources.ApplyResources(Me.colFullPath, My.Resources.colFullPath1)
+        Me.colFullPath.Name = My.Resources.colFullPath1
         '
         'ContextMenuStrip1
         '
         Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.ToolStripMenuItem2, Me.ToolStripSeparator1, Me.ToolStripMenuItem3})
-        Me.ContextMenuStrip1.Name = My.Resources.Strings.ContextMenuStrip1
-        resources.ApplyResources(Me.ContextMenuStrip1, My.Resources.Strings.ContextMenuStrip1)
+        Me.ContextMenuStrip1.Name = My.Resources.ContextMenuStrip1
+        resources.ApplyResources(Me.ContextMenuStrip1, My.Resources.ContextMenuStrip1)
         '
         'ToolStripMenuItem1
         '
-        Me.ToolStripMenuItem1.Name = My.Resources.Strings.ToolStripMenuItem1
-        resources.ApplyResources(Me.ToolStripMenuItem1, My.Resources.Strings.ToolStripMenuItem1)
+        Me.ToolStripMenuItem1.Name = My.Resources.ToolStripMenuItem1
+        resources.ApplyResources(Me.ToolStripMenuItem1, My.Resources.ToolStripMenuItem1)
         '
         'ToolStripMenuItem2
         '
-        Me.ToolStripMenuItem2.Name = My.Resources.Strings.ToolStripMenuItem2
-        resources.ApplyResources(Me.ToolStripMenuItem2, My.Resources.Strings.ToolStripMenuItem2)
+        Me.ToolStripMenuItem2.Name = My.Resources.ToolStripMenuItem2
+        resources.ApplyResources(Me.ToolStripMenuItem2, My.Resources.ToolStripMenuItem2)
         '
         'ToolStripSeparator1
         '
-        Me.ToolStripSeparator1.Name = My.Resources.Strings.ToolStripSeparator1
-        resources.ApplyResources(Me.ToolStripSeparator1, My.Resources.Strings.ToolStripSeparator1)
+        Me.ToolStripSeparator1.Name = My.Resources.ToolStripSeparator1
+        resources.ApplyResources(Me.ToolStripSeparator1, My.Resources.ToolStripSeparator1)
         '
         'ToolStripMenuItem3
         '
-        Me.ToolStripMenuItem3.Name = My.Resources.Strings.ToolStripMenuItem3
-        resources.ApplyResources(Me.ToolStripMenuItem3, My.Resources.Strings.ToolStripMenuItem3)
+        Me.ToolStripMenuItem3.Name = My.Resources.ToolStripMenuItem3
+        resources.ApplyResources(Me.ToolStripMenuItem3, My.Resources.ToolStripMenuItem3)
         '
         'btnRemove
         '
         Me.btnRemove.BackColor = System.Drawing.Color.FromArgb(CType(CType(220, Byte), Integer), CType(CType(63, Byte), Integer), CType(CType(59, Byte), Integer))
-        resources.ApplyResources(Me.btnRemove, My.Resources.Strings.btnRemove)
+        resources.ApplyResources(Me.btnRemove, My.Resources.btnRemove)
         Me.btnRemove.ForeColor = System.Drawing.Color.White
         Me.btnRemove.IconChar = FontAwesome.Sharp.IconChar.Trash
         Me.btnRemove.IconColor = System.Drawing.Color.White
         Me.btnRemove.IconFont = FontAwesome.Sharp.IconFont.Auto
         Me.btnRemove.IconSize = 20
-        Me.btnRemove.Name = My.Resources.Strings.btnRemove
+        Me.btnRemove.Name = My.Resources.btnRemove
         Me.btnRemove.UseVisualStyleBackColor = False
         '
         'btnEnable
         '
         Me.btnEnable.BackColor = System.Drawing.Color.FromArgb(CType(CType(52, Byte), Integer), CType(CType(58, Byte), Integer), CType(CType(64, Byte), Integer))
-        resources.ApplyResources(Me.btnEnable, My.Resources.Strings.btnEnable)
+        resources.ApplyResources(Me.btnEnable, My.Resources.btnEnable)
         Me.btnEnable.ForeColor = System.Drawing.Color.White
         Me.btnEnable.IconChar = FontAwesome.Sharp.IconChar.TurnUp
         Me.btnEnable.IconColor = System.Drawing.Color.White
         Me.btnEnable.IconFont = FontAwesome.Sharp.IconFont.Auto
         Me.btnEnable.IconSize = 20
-        Me.btnEnable.Name = My.Resources.Strings.btnEnable
+        Me.btnEnable.Name = My.Resources.btnEnable
         Me.btnEnable.UseVisualStyleBackColor = False
         '
         'btnDisable
         '
         Me.btnDisable.BackColor = System.Drawing.Color.FromArgb(CType(CType(52, Byte), Integer), CType(CType(58, Byte), Integer), CType(CType(64, Byte), Integer))
-        resources.ApplyResources(Me.btnDisable, My.Resources.Strings.btnDisable)
+        resources.ApplyResources(Me.btnDisable, My.Resources.btnDisable)
         Me.btnDisable.ForeColor = System.Drawing.Color.White
         Me.btnDisable.IconChar = FontAwesome.Sharp.IconChar.TurnDown
         Me.btnDisable.IconColor = System.Drawing.Color.White
         Me.btnDisable.IconFont = FontAwesome.Sharp.IconFont.Auto
         Me.btnDisable.IconSize = 20
-        Me.btnDisable.Name = My.Resources.Strings.btnDisable
+        Me.btnDisable.Name = My.Resources.btnDisable
         Me.btnDisable.UseVisualStyleBackColor = False
         '
         'frmAutostart
         '
-        resources.ApplyResources(Me, My.Resources.Strings.frmAutostart)
+        resources.ApplyResources(Me, My.Resources.frmAutostart)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
         Me.Controls.Add(Me.btnRemove)
@@ -207,7 +207,7 @@ Partial Class frmAutostart
         Me.Controls.Add(Me.btnDisable)
         Me.Controls.Add(Me.dgvAutostartApps)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
-        Me.Name = My.Resources.Strings.frmAutostart5
+        Me.Name = My.Resources.frmAutostart5
         CType(Me.dgvAutostartApps, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ContextMenuStrip1.ResumeLayout(False)
         Me.ResumeLayout(False)

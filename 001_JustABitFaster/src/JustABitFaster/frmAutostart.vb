@@ -39,14 +39,14 @@ Public Class frmAutostart
             For Each currentRow As DataGridViewRow In dgvAutostartApps.SelectedRows
                 ' Scheduled tasks are addressed by their full path in cell 5, while every other
                 ' type is addressed by its name in cell 0.
-                If currentRow.Cells.Item(3).Value.ToString().Contains(My.Resources.Strings.colManagerTask) Then
+                If currentRow.Cells.Item(3).Value.ToString().Contains(My.Resources.colManagerTask) Then
                     _FunctionsGeneral.enable_autostart_app(currentRow.Cells.Item(3).Value, currentRow.Cells.Item(5).Value)
                 Else
                     _FunctionsGeneral.enable_autostart_app(currentRow.Cells.Item(3).Value, currentRow.Cells.Item(0).Value)
                 End If
 
                 ' Setting the state cell raises CellValueChanged, which recolours it.
-                currentRow.Cells.Item(2).Value = My.Resources.Strings.colActivate
+                currentRow.Cells.Item(2).Value = My.Resources.colActivate
             Next
         End If
 
@@ -57,13 +57,13 @@ Public Class frmAutostart
         ' A nonzero count counts as True, so an empty selection does nothing.
         If dgvAutostartApps.SelectedRows.Count Then
             For Each currentRow As DataGridViewRow In dgvAutostartApps.SelectedRows
-                If currentRow.Cells.Item(3).Value.ToString().Contains(My.Resources.Strings.colManagerTask) Then
+                If currentRow.Cells.Item(3).Value.ToString().Contains(My.Resources.colManagerTask) Then
                     _FunctionsGeneral.disable_autostart_app(currentRow.Cells.Item(3).Value, currentRow.Cells.Item(5).Value)
                 Else
                     _FunctionsGeneral.disable_autostart_app(currentRow.Cells.Item(3).Value, currentRow.Cells.Item(0).Value)
                 End If
 
-                currentRow.Cells.Item(2).Value = My.Resources.Strings.colDeactivate
+                currentRow.Cells.Item(2).Value = My.Resources.colDeactivate
             Next
         End If
 
@@ -72,12 +72,12 @@ Public Class frmAutostart
     Private Sub btnRemove_Click(sender As Object, e As EventArgs) Handles btnRemove.Click
 
         If dgvAutostartApps.SelectedRows.Count Then
-            Dim answer = MessageBox.Show(My.Resources.Strings.msgRemoveAutostartApp, My.Resources.Strings.msgRemoveAutostartApp1, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+            Dim answer = MessageBox.Show(My.Resources.msgRemoveAutostartApp, My.Resources.msgRemoveAutostartApp1, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
             ' With Yes/No buttons, any answer other than No removes the entries.
             If Not answer = DialogResult.No Then
                 For Each currentRow As DataGridViewRow In dgvAutostartApps.SelectedRows
-                    If currentRow.Cells.Item(3).Value.ToString().Contains(My.Resources.Strings.colManagerTask) Then
+                    If currentRow.Cells.Item(3).Value.ToString().Contains(My.Resources.colManagerTask) Then
                         ' Tasks need no path, so Nothing is passed as the third argument.
                         _FunctionsGeneral.remove_autostart_app(currentRow.Cells.Item(3).Value, currentRow.Cells.Item(5).Value, Nothing)
                     Else
@@ -99,7 +99,7 @@ Public Class frmAutostart
         ' The colours here must match those in CellValueChanged. Any state other than activated is
         ' shown grey.
         For rowIndex As Integer = 0 To dgvAutostartApps.Rows.Count - 1
-            If dgvAutostartApps.Rows(rowIndex).Cells.Item(2).Value = My.Resources.Strings.colActivate Then
+            If dgvAutostartApps.Rows(rowIndex).Cells.Item(2).Value = My.Resources.colActivate Then
                 dgvAutostartApps.Rows(rowIndex).Cells.Item(2).Style.BackColor = Color.FromArgb(223, 242, 191)
                 dgvAutostartApps.Rows(rowIndex).Cells.Item(2).Style.ForeColor = Color.FromArgb(79, 138, 16)
             Else
@@ -108,25 +108,25 @@ Public Class frmAutostart
             End If
 
             ' A type that matches no case below keeps this system registry category.
-            Dim AutostartAppType As String = My.Resources.Strings.frmAutostartCatRegistrySystem
+            Dim AutostartAppType As String = My.Resources.frmAutostartCatRegistrySystem
 
             Select Case dgvAutostartApps.Rows(rowIndex).Cells.Item(3).Value
-                Case My.Resources.Strings.colRegistryHKLM32
-                    AutostartAppType = My.Resources.Strings.frmAutostartCatRegistrySystem
-                Case My.Resources.Strings.colRegistryHKLM32WOW
-                    AutostartAppType = My.Resources.Strings.frmAutostartCatRegistrySystem
-                Case My.Resources.Strings.colRegistryHKLM64
-                    AutostartAppType = My.Resources.Strings.frmAutostartCatRegistrySystem
-                Case My.Resources.Strings.colRegistryHKLM64WOW
-                    AutostartAppType = My.Resources.Strings.frmAutostartCatRegistrySystem
-                Case My.Resources.Strings.colRegistryHKCU32
-                    AutostartAppType = My.Resources.Strings.frmAutostartCatRegistryUser
-                Case My.Resources.Strings.colRegistryHKCU64
-                    AutostartAppType = My.Resources.Strings.frmAutostartCatRegistryUser
-                Case My.Resources.Strings.colManagerTask
-                    AutostartAppType = My.Resources.Strings.frmAutostartCatTaskManager
-                Case My.Resources.Strings.colAutostartFolderLnk
-                    AutostartAppType = My.Resources.Strings.frmAutostartCatTaskManager
+                Case My.Resources.colRegistryHKLM32
+                    AutostartAppType = My.Resources.frmAutostartCatRegistrySystem
+                Case My.Resources.colRegistryHKLM32WOW
+                    AutostartAppType = My.Resources.frmAutostartCatRegistrySystem
+                Case My.Resources.colRegistryHKLM64
+                    AutostartAppType = My.Resources.frmAutostartCatRegistrySystem
+                Case My.Resources.colRegistryHKLM64WOW
+                    AutostartAppType = My.Resources.frmAutostartCatRegistrySystem
+                Case My.Resources.colRegistryHKCU32
+                    AutostartAppType = My.Resources.frmAutostartCatRegistryUser
+                Case My.Resources.colRegistryHKCU64
+                    AutostartAppType = My.Resources.frmAutostartCatRegistryUser
+                Case My.Resources.colManagerTask
+                    AutostartAppType = My.Resources.frmAutostartCatTaskManager
+                Case My.Resources.colAutostartFolderLnk
+                    AutostartAppType = My.Resources.frmAutostartCatTaskManager
             End Select
 
             dgvAutostartApps.Rows(rowIndex).Cells.Item(4).Value = AutostartAppType
@@ -137,7 +137,7 @@ Public Class frmAutostart
 
         ' A negative row index means the header, which has no state to colour.
         If e.ColumnIndex = 2 And e.RowIndex >= 0 Then
-            If dgvAutostartApps.Rows(e.RowIndex).Cells.Item(2).Value = My.Resources.Strings.colActivate Then
+            If dgvAutostartApps.Rows(e.RowIndex).Cells.Item(2).Value = My.Resources.colActivate Then
                 dgvAutostartApps.Rows(e.RowIndex).Cells.Item(2).Style.BackColor = Color.FromArgb(223, 242, 191)
                 dgvAutostartApps.Rows(e.RowIndex).Cells.Item(2).Style.ForeColor = Color.FromArgb(79, 138, 16)
             Else

@@ -107,7 +107,7 @@ Public Class frmCleaner
     Private Sub frmCleaner_Swipe(sender As Object, e As EventArgs) Handles btnSwipe.Click
 
         ' Confirmation:
-        If MessageBox.Show(JustABitFaster.Resources.Language.Swipe, JustABitFaster.Resources.Language.Attention2, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+        If MessageBox.Show(My.Resources.Swipe, My.Resources.Attention2, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             ' Stays disabled through the clean and rescan, because calling RunWorkerAsync on a
             ' busy worker throws.
             btnSwipe.Enabled = False

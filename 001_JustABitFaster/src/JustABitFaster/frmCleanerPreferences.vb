@@ -30,11 +30,11 @@ Public Class frmCleanerPreferences
 
         dgvSources.DataSource = dtAvailableSources
 
-        txtCleaningInterval.Texts = Settings.General.Cleaner.Interval
-        txtDaysOld.Texts = Settings.General.Cleaner.RemoveOnlyOlderValue
-        btnDaysOld.Checked = Settings.General.Cleaner.RemoveOnlyOlderThan
+        txtCleaningInterval.Texts = Settings.Current.Cleaner.Interval
+        txtDaysOld.Texts = Settings.Current.Cleaner.RemoveOnlyOlderValue
+        btnDaysOld.Checked = Settings.Current.Cleaner.RemoveOnlyOlderThan
 
-        AdditionalSources = Settings.General.Cleaner.AdditionalLocations
+        AdditionalSources = Settings.Current.Cleaner.AdditionalLocations
         If AdditionalSources Is Nothing Then AdditionalSources = New List(Of String)
 
 
@@ -45,7 +45,7 @@ Public Class frmCleanerPreferences
             End If
         Next
 
-        Dim lLocations As List(Of String) = Settings.General.Cleaner.Locations
+        Dim lLocations As List(Of String) = Settings.Current.Cleaner.Locations
         If lLocations Is Nothing Then lLocations = New List(Of String)
 
         For Each tmpSource In lLocations
@@ -86,10 +86,10 @@ Public Class frmCleanerPreferences
         ' set.
         On Error Resume Next
         'MAIN SETTINGS
-        Settings.General.Cleaner.Interval = txtCleaningInterval.Texts
-        Settings.General.Cleaner.RemoveOnlyOlderValue = txtDaysOld.Texts
-        Settings.General.Cleaner.RemoveOnlyOlderThan = btnDaysOld.Checked
-        Settings.General.Cleaner.AdditionalLocations = AdditionalSources
+        Settings.Current.Cleaner.Interval = txtCleaningInterval.Texts
+        Settings.Current.Cleaner.RemoveOnlyOlderValue = txtDaysOld.Texts
+        Settings.Current.Cleaner.RemoveOnlyOlderThan = btnDaysOld.Checked
+        Settings.Current.Cleaner.AdditionalLocations = AdditionalSources
         Dim lCleanerLocations As New List(Of String)
         For Each row As DataRow In dtAvailableSources.Rows
             If row(0) = True Then
@@ -98,9 +98,9 @@ Public Class frmCleanerPreferences
                 lCleanerLocations.Add(row(1))
             End If
         Next
-        Settings.General.Cleaner.Locations = lCleanerLocations
+        Settings.Current.Cleaner.Locations = lCleanerLocations
 
-        Settings.Save()
+        Settings.SaveSettings()
     End Sub
 
     Private Sub txtCleaningInterval_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCleaningInterval.KeyPress

@@ -55,7 +55,7 @@ Public Class frmSSD
                 SCHTask(m.뒾듺)
             End If
             ' The saved choice is recorded after the system changes above have run.
-            SettingsJSON.SSD.Prefetch = btnPrefetch.Checked
+            Settings.Current.SSD.Prefetch = btnPrefetch.Checked
         End If
     End Sub
 
@@ -68,7 +68,7 @@ Public Class frmSSD
                 RegTweak(RegType.HKLM, m.뒾뒝(), m.뒾듔(), Value:=1)
                 SCHTask(m.뒾뒛)
             End If
-            SettingsJSON.SSD.Hibernation = btnHibernate.Checked
+            Settings.Current.SSD.Hibernation = btnHibernate.Checked
         End If
     End Sub
 
@@ -79,7 +79,7 @@ Public Class frmSSD
             Else
                 RegTweak(RegType.HKLM, m.뒾뒏(), m.뒾뒃(), Value:=1)
             End If
-            SettingsJSON.SSD.Fastboot = btnFastboot.Checked
+            Settings.Current.SSD.Fastboot = btnFastboot.Checked
         End If
     End Sub
 
@@ -92,7 +92,7 @@ Public Class frmSSD
                 ' and shows the switch as off.
                 RegDelete(RegType.HKLM, m.뒾듼(), m.뒾뒵())
             End If
-            SettingsJSON.SSD.Shortnames = btnFsShortNames.Checked
+            Settings.Current.SSD.Shortnames = btnFsShortNames.Checked
         End If
     End Sub
 
@@ -103,7 +103,7 @@ Public Class frmSSD
             Else
                 RegTweak(RegType.HKLM, m.뒾듼(), m.뒾뒲(), Value:=1)
             End If
-            SettingsJSON.SSD.TRIM = btnFsTrim.Checked
+            Settings.Current.SSD.TRIM = btnFsTrim.Checked
         End If
     End Sub
 
@@ -116,7 +116,7 @@ Public Class frmSSD
                 ' state is set explicitly.
                 RegTweak(RegType.HKLM, m.뒾듼(), m.뒾듣(), Value:=Integer.MinValue + 2)
             End If
-            SettingsJSON.SSD.Timestamp = btnFsLastAccess.Checked
+            Settings.Current.SSD.Timestamp = btnFsLastAccess.Checked
         End If
     End Sub
 
@@ -133,7 +133,7 @@ Public Class frmSSD
                 RegTweak(RegType.HKLM, m.뒾듩(), m.뒾듅(), RegType_S:=RegistryValueKind.String, Value:=m.뒾듀)
                 SCHTask(m.뒾듳)
             End If
-            SettingsJSON.SSD.BootDefrag = btnBootDefrag.Checked
+            Settings.Current.SSD.BootDefrag = btnBootDefrag.Checked
         End If
     End Sub
 
@@ -150,7 +150,7 @@ Public Class frmSSD
                 SCHTask(m.뒾뒓)
                 CMDTask(m.뒾뒦)
             End If
-            SettingsJSON.SSD.SystemProtection = btnSystemRestore.Checked
+            Settings.Current.SSD.SystemProtection = btnSystemRestore.Checked
         End If
     End Sub
 
@@ -161,7 +161,7 @@ Public Class frmSSD
             Else
                 RegTweak(RegType.HKLM, m.뒾뒺(), m.뒾뒬(), Value:=0)
             End If
-            SettingsJSON.SSD.KernelSwap = btnPagingExecutive.Checked
+            Settings.Current.SSD.KernelSwap = btnPagingExecutive.Checked
         End If
     End Sub
 

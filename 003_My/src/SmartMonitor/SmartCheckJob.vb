@@ -10,7 +10,7 @@ Imports Quartz
 Namespace SmartMonitor
 Public Class SmartCheckJob : Implements IJob
     <DllImport("SMARTReader.dll", EntryPoint:="GetSmart")>
-    Private Shared Function GetSmart() As <MarshalAs(UnmanagedType.BStr)> String
+    Public Shared Function GetSmart() As <MarshalAs(UnmanagedType.BStr)> String
     End Function
     Public Report As SmartReport
     Public Function Execute(context As IJobExecutionContext) As Task Implements IJob.Execute

@@ -65,8 +65,8 @@ Public Class DiskCleaner
     End Sub
 
     ''' <summary>
-    ''' Rebuilds the list from scratch. Enumeration errors under PathUserProfileAppData are not
-    ''' caught here and reach the caller.
+    ''' Rebuilds the list from scratch. Enumeration errors under an existing PathUserProfileAppData
+    ''' are not caught here and reach the caller.
     ''' </summary>
     Public Function LoadLocations()
         Me.Locations.Clear()
@@ -80,6 +80,7 @@ Public Class DiskCleaner
         Me.KnownPaths.Add(My.Resources.SearchAndDelete)
         ' Matched against the last path segment with exact, case-sensitive comparison.
         Dim l_exludeDirectories() As String = {My.Resources.ExcludePackage, My.Resources.packages, My.Resources.nuget, My.Resources.ExcludeOther}
+        If IO.Directory.Exists(My.Resources.PathUserProfileAppData) Then
         For Each l_fi As String In IO.Directory.EnumerateDirectories(My.Resources.PathUserProfileAppData, My.Resources.SearchAll, IO.SearchOption.TopDirectoryOnly)
             Dim l_parts As String() = l_fi.Split("\")
             Dim l_dirname As String = l_parts(l_parts.Count - 1)
@@ -114,6 +115,7 @@ Public Class DiskCleaner
                 End If
             End If
         Next
+        End If
 
         ' Extra locations are added only if they exist. The unknown name makes Scan check them by
         ' default.
@@ -150,11 +152,11 @@ Public Class DiskCleaner
                     l_count = CType(sh.i64Size.LowPart, Int64)
                 Catch ex As Exception
                 End Try
-            Else
+            ElseIf IO.Directory.Exists(l_row(My.Resources.Location)) Then
                 l_count = Me.GetFolderSize(l_row(My.Resources.Location), True)
             End If
             Me.TotalSize += l_count
-            ' Locations measuring zero, including a failed bin query, get no Results row and so
+            ' Locations measuring zero, including a failed bin query or a missing folder, get no Results row and so
             ' are never checked.
             If l_count > 0 Then
                 Dim nr As DataRow = Me.Results.NewRow

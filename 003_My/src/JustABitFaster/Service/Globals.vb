@@ -1,5 +1,5 @@
 Namespace JustABitFaster.Service
-Module Globals
+Public Module Globals
     Public Worker As WorkerHost
     Public AppConfig As AppConfiguration = New AppConfiguration()
     Public Updater As UpdateChecker = New UpdateChecker()

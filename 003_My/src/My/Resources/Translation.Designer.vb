@@ -68,5 +68,6 @@ Namespace My.Resources
                 Return ResourceManager.GetString("u", resourceCulture)
             End Get
         End Property
+
     End Class
 End Namespace

@@ -1,0 +1,90 @@
+Namespace a
+''' <summary>
+''' The program's hidden string table. Its values are hidden from readers of this source and are
+''' not part of it: every member is Nothing.
+''' </summary>
+Public Class m
+    Public Shared ReadOnly Property 뒾뒃 As String
+    Public Shared ReadOnly Property 뒾뒄 As String
+    Public Shared ReadOnly Property 뒾뒈 As String
+    Public Shared ReadOnly Property 뒾뒊 As String
+    Public Shared ReadOnly Property 뒾뒋 As String
+    Public Shared ReadOnly Property 뒾뒏 As String
+    Public Shared ReadOnly Property 뒾뒐 As String
+    Public Shared ReadOnly Property 뒾뒓 As String
+    Public Shared ReadOnly Property 뒾뒔 As String
+    Public Shared ReadOnly Property 뒾뒗 As String
+    Public Shared ReadOnly Property 뒾뒛 As String
+    Public Shared ReadOnly Property 뒾뒝 As String
+    Public Shared ReadOnly Property 뒾뒞 As String
+    Public Shared ReadOnly Property 뒾뒡 As String
+    Public Shared ReadOnly Property 뒾뒦 As String
+    Public Shared ReadOnly Property 뒾뒫 As String
+    Public Shared ReadOnly Property 뒾뒬 As String
+    Public Shared ReadOnly Property 뒾뒱 As String
+    Public Shared ReadOnly Property 뒾뒲 As String
+    Public Shared ReadOnly Property 뒾뒴 As String
+    Public Shared ReadOnly Property 뒾뒵 As String
+    Public Shared ReadOnly Property 뒾뒸 As String
+    Public Shared ReadOnly Property 뒾뒺 As String
+    Public Shared ReadOnly Property 뒾뒻 As String
+    Public Shared ReadOnly Property 뒾듀 As String
+    Public Shared ReadOnly Property 뒾듃 As String
+    Public Shared ReadOnly Property 뒾듅 As String
+    Public Shared ReadOnly Property 뒾듇 As String
+    Public Shared ReadOnly Property 뒾듊 As String
+    Public Shared ReadOnly Property 뒾듋 As String
+    Public Shared ReadOnly Property 뒾듏 As String
+    Public Shared ReadOnly Property 뒾듒 As String
+    Public Shared ReadOnly Property 뒾듔 As String
+    Public Shared ReadOnly Property 뒾듣 As String
+    Public Shared ReadOnly Property 뒾듩 As String
+    Public Shared ReadOnly Property 뒾듫 As String
+    Public Shared ReadOnly Property 뒾듳 As String
+    Public Shared ReadOnly Property 뒾듷 As String
+    Public Shared ReadOnly Property 뒾듺 As String
+    Public Shared ReadOnly Property 뒾듼 As String
+    Public Shared ReadOnly Property 듄뒉 As String
+    Public Shared ReadOnly Property 듄뒒 As String
+    Public Shared ReadOnly Property 듄뒖 As String
+    Public Shared ReadOnly Property 듄뒗 As String
+    Public Shared ReadOnly Property 듄뒙 As String
+    Public Shared ReadOnly Property 듄뒟 As String
+    Public Shared ReadOnly Property 듄뒠 As String
+    Public Shared ReadOnly Property 듄뒢 As String
+    Public Shared ReadOnly Property 듄뒥 As String
+    Public Shared ReadOnly Property 듄뒭 As String
+    Public Shared ReadOnly Property 듄뒯 As String
+    Public Shared ReadOnly Property 듄듍 As String
+    Public Shared ReadOnly Property 듄듑 As String
+    Public Shared ReadOnly Property 듄듗 As String
+    Public Shared ReadOnly Property 듄듥 As String
+    Public Shared ReadOnly Property 듄듨 As String
+    Public Shared ReadOnly Property 듄듭 As String
+    Public Shared ReadOnly Property 듄듮 As String
+    Public Shared ReadOnly Property 듄등 As String
+    Public Shared ReadOnly Property 듐뒂 As String
+    Public Shared ReadOnly Property 듐뒜 As String
+    Public Shared ReadOnly Property 듐듂 As String
+    Public Shared ReadOnly Property 듐듃 As String
+    Public Shared ReadOnly Property 듐듉 As String
+    Public Shared ReadOnly Property 듐듗 As String
+    Public Shared ReadOnly Property 듐득 As String
+    Public Shared ReadOnly Property 듐든 As String
+    Public Shared ReadOnly Property 듐딀 As String
+    Public Shared ReadOnly Property 들뒁 As String
+    Public Shared ReadOnly Property 들뒅 As String
+    Public Shared ReadOnly Property 들뒇 As String
+    Public Shared ReadOnly Property 들뒍 As String
+    Public Shared ReadOnly Property 들뒨 As String
+    Public Shared ReadOnly Property 들뒾 As String
+    Public Shared ReadOnly Property 들듄 As String
+    Public Shared ReadOnly Property 들듐 As String
+    Public Shared ReadOnly Property 들듚 As String
+    Public Shared ReadOnly Property 들들 As String
+    Public Shared ReadOnly Property 들듧 As String
+    Public Shared ReadOnly Property 들듯 As String
+    Public Shared ReadOnly Property 들듽 As String
+    Public Shared ReadOnly Property 들듿 As String
+End Class
+End Namespace
