@@ -28,7 +28,6 @@ Module Program
                 answer = Refusal(request)
             End If
             Dim bytes As Byte() = Encoding.UTF8.GetBytes(answer)
-            context.Response.KeepAlive = False
             context.Response.ContentLength64 = bytes.Length
             context.Response.OutputStream.Write(bytes, 0, bytes.Length)
             context.Response.Close()

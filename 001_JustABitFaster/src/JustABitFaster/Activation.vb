@@ -383,6 +383,7 @@ Public Class Activation
             postStream.Close()
             Dim instream As Stream = CType(request.GetResponse(), HttpWebResponse).GetResponseStream()
             Dim text As String = New StreamReader(instream).ReadToEnd()
+            instream.Close()
             If text IsNot Nothing Then
                 Return text
             End If

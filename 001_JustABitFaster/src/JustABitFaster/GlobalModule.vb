@@ -20,10 +20,11 @@ Public Module GlobalModule
         End Try
     End Function
 
-    ''' <summary>True when the task exists and is not disabled.</summary>
+    ''' <summary>True when schtasks lists the task and its line does not say Disabled.</summary>
     Public Function CheckTaskSchedulerEnabled(name As String) As Boolean
         Dim l_output As String = ""
-        Return Schtasks("/Query /TN """ & name & """", l_output) = 0 AndAlso Not l_output.Contains("Disabled")
+        If Schtasks("/Query /TN """ & name & """", l_output) <> 0 Then Return False
+        Return l_output.Split(ControlChars.Lf).Any(Function(l) l.Contains(name) AndAlso Not l.Contains("Disabled"))
     End Function
 
     ''' <summary>Runs the task now, so the new settings take effect.</summary>

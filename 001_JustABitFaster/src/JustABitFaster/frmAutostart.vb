@@ -84,7 +84,7 @@ Public Class frmAutostart
                         _FunctionsGeneral.remove_autostart_app(currentRow.Cells.Item(3).Value, currentRow.Cells.Item(0).Value, currentRow.Cells.Item(1).Value)
                     End If
 
-                    dgvAutostartApps.Rows.RemoveAt(currentRow.Index)
+                    _FunctionsGeneral.bsAutostartApps.Remove(currentRow.DataBoundItem)
                 Next
             End If
         End If

@@ -212,7 +212,7 @@ Partial Class frmDashboard
         '
         'imgSpinner
         '
-        Me.imgSpinner.Image = Global.My.Resources.Resources.spinner
+        Me.imgSpinner.Image = Global.My.Resources.spinner
         resources.ApplyResources(Me.imgSpinner, "imgSpinner")
         Me.imgSpinner.Name = "imgSpinner"
         Me.imgSpinner.TabStop = False

@@ -76,7 +76,7 @@ Public Class frmDashboard
                 TotalMemVar = UInt64.Parse(CompInfo.TotalPhysicalMemory.ToString())
                 ' Used memory is total physical memory minus available physical memory, in bytes.
                 UsedMemVar = UInt64.Parse(CompInfo.TotalPhysicalMemory.ToString()) - UInt64.Parse(CompInfo.AvailablePhysicalMemory.ToString())
-                Values.TotalMemory = PotentialSweepAmount.FormatSize(UsedMemVar) & a.m.듄뒯() & PotentialSweepAmount.FormatSize(TotalMemVar)
+                Values.TotalMemory = JustABitFaster.Service.DiskCleaner.FormatSize(UsedMemVar) & a.m.듄뒯() & JustABitFaster.Service.DiskCleaner.FormatSize(TotalMemVar)
                 ' For example, 4 GB used of 16 GB gives 25. Math.Round rounds halves to even, so
                 ' 37.5 shows as 38.
                 Values.UsedPercentage = Math.Round((UsedMemVar / TotalMemVar) * 100, 0)
@@ -203,7 +203,7 @@ Public Class frmDashboard
     Private Sub SmartLoader_DoWork(sender As Object, e As DoWorkEventArgs) Handles SmartLoader.DoWork
         Try
             ' If reading the drives fails, nothing is reported, so the grid stays empty.
-            Dim SmartValues = New DriveSmart(SmartInfo.GetDrives())
+            Dim SmartValues = New SmartMonitor.SmartReport(SmartMonitor.SmartCheckJob.GetSmart())
             SmartLoader.ReportProgress(100, SmartValues)
         Catch ex As Exception
         End Try
@@ -234,19 +234,19 @@ Public Class frmDashboard
 
         ' Autostart Apps
         Try
-            Dim AutostartApps As New Autostart()
+            Dim AutostartApps As New Functions.General()
 
-            AutostartApps.LoadEntries()
-            Values.AutostartCount = AutostartApps.GetCount()
+            AutostartApps.load_autostart_apps()
+            Values.AutostartCount = AutostartApps.bsAutostartApps.Count
         Catch ex As Exception
         End Try
         DataLoader.ReportProgress(a.m.듄뒢(), Values)
 
         Try
-            Dim PSA As New PotentialSweepAmount
-            PSA.CollectFiles()
-            PSA.CalculateSize()
-            Values.SweepAmount = PotentialSweepAmount.FormatSize(PSA.TotalSize)
+            Dim PSA As New JustABitFaster.Service.DiskCleaner
+            PSA.LoadLocations()
+            PSA.Scan()
+            Values.SweepAmount = JustABitFaster.Service.DiskCleaner.FormatSize(PSA.TotalSize)
         Catch ex As Exception
         End Try
         DataLoader.ReportProgress(a.m.듄뒖(), Values)
@@ -272,12 +272,12 @@ Public Class frmDashboard
 
     Private Sub SmartLoader_ProgressChanged(sender As Object, e As ProgressChangedEventArgs) Handles SmartLoader.ProgressChanged
         If (e.ProgressPercentage = 100) Then
-            For Each drive As KeyValuePair(Of String, DriveInfoItem) In CType(e.UserState, DriveSmart).ListOfStorage
+            For Each drive As KeyValuePair(Of String, SmartMonitor.SmartDrive) In CType(e.UserState, SmartMonitor.SmartReport).Drives
                 ' Adding a row raises RowsAdded, which colours the state and temperature cells.
                 ' IIf evaluates both resources, and a true SmartStatus shows the warning marker.
                 dgvDrives.Rows.Add(
-                drive.Value.Model & a.m.뒾듋() & drive.Value.SerialNumber,
-                IIf(drive.Value.SmartStatus, My.Resources.warning, My.Resources.check),
+                drive.Value.Model & a.m.뒾듋() & drive.Value.Serial,
+                IIf(drive.Value.Failing, My.Resources.warning, My.Resources.check),
                 drive.Value.Temperature & a.m.듄듍())
             Next
             PanelSMART.Visible = True

@@ -59,7 +59,7 @@ Partial Class frmHosts
         Me.dgvHosts.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
         DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle10.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
-        DataGridViewCellStyle10.Font = New System.Drawing.Font(My.Resources.SharedReferences.OpenSansRegular, 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        DataGridViewCellStyle10.Font = New System.Drawing.Font(My.Resources.OpenSansRegular, 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         DataGridViewCellStyle10.ForeColor = System.Drawing.SystemColors.WindowText
         DataGridViewCellStyle10.Padding = New System.Windows.Forms.Padding(10)
         DataGridViewCellStyle10.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
@@ -70,7 +70,7 @@ Partial Class frmHosts
         Me.dgvHosts.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colActive, Me.colIP, Me.colAddress, Me.colComment})
         DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle11.BackColor = System.Drawing.SystemColors.Window
-        DataGridViewCellStyle11.Font = New System.Drawing.Font(My.Resources.SharedReferences.OpenSansRegular, 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        DataGridViewCellStyle11.Font = New System.Drawing.Font(My.Resources.OpenSansRegular, 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         DataGridViewCellStyle11.ForeColor = System.Drawing.SystemColors.ControlText
         DataGridViewCellStyle11.Padding = New System.Windows.Forms.Padding(6)
         DataGridViewCellStyle11.SelectionBackColor = System.Drawing.SystemColors.Highlight
@@ -94,7 +94,7 @@ Partial Class frmHosts
         '
         'colActive
         '
-        Me.colActive.DataPropertyName = My.Resources.SharedReferences.DataGridHostsActive
+        Me.colActive.DataPropertyName = My.Resources.DataGridHostsActive
         Me.colActive.FillWeight = 15.0!
         resources.ApplyResources(Me.colActive, "colActive")
         Me.colActive.Name = "colActive"
@@ -103,21 +103,21 @@ Partial Class frmHosts
         '
         'colIP
         '
-        Me.colIP.DataPropertyName = My.Resources.SharedReferences.DataGridHostsIP
+        Me.colIP.DataPropertyName = My.Resources.DataGridHostsIP
         Me.colIP.FillWeight = 40.0!
         resources.ApplyResources(Me.colIP, "colIP")
         Me.colIP.Name = "colIP"
         '
         'colAddress
         '
-        Me.colAddress.DataPropertyName = My.Resources.SharedReferences.DataGridHostsAddress
+        Me.colAddress.DataPropertyName = My.Resources.DataGridHostsAddress
         Me.colAddress.FillWeight = 40.0!
         resources.ApplyResources(Me.colAddress, "colAddress")
         Me.colAddress.Name = "colAddress"
         '
         'colComment
         '
-        Me.colComment.DataPropertyName = My.Resources.SharedReferences.DataGridHostsComment
+        Me.colComment.DataPropertyName = My.Resources.DataGridHostsComment
         Me.colComment.FillWeight = 60.0!
         resources.ApplyResources(Me.colComment, "colComment")
         Me.colComment.Name = "colComment"
@@ -200,7 +200,7 @@ Partial Class frmHosts
         Me.Controls.Add(Me.btnSave)
         Me.Controls.Add(Me.dgvHosts)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
-        Me.Name = My.Resources.SharedReferences.FormHosts
+        Me.Name = My.Resources.FormHosts
         CType(Me.dgvHosts, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ContextMenuStrip1.ResumeLayout(False)
         Me.ResumeLayout(False)

@@ -1,22 +1,22 @@
 Namespace JustABitFaster
 Public Class frmHosts
-	Public hostFile As New fileHosts
+	Public hostFile As New 듧.호스트파일
 
 	Private Sub frmHosts_Load(sender As Object, e As EventArgs) Handles Me.Load
 		' Column order is colActive, colIP, colAddress, colComment, so the cell indexes used below
 		' depend on it.
 		dgvHosts.AutoGenerateColumns = False
-		dgvHosts.DataSource = hostFile.colRecords
+		dgvHosts.DataSource = hostFile.목록
 
-		lblLastUpdate.Text = global_text.LastUpdate + " - " + hostFile.timeStamp
+		lblLastUpdate.Text = My.Resources.LastUpdate + " - " + hostFile.수정시각
 	End Sub
 
 	Private Sub btnNew_Click(sender As Object, e As EventArgs) Handles btnNew.Click
 		Dim frmHE = New frmHostsEdit
 		frmHE.isNew = True
 		If frmHE.ShowDialog() = DialogResult.OK Then
-			If Not hostFile.Create(frmHE.txtIP.Texts, frmHE.txtHost.Texts, frmHE.txtComment.Texts, frmHE.btnActive.Checked) Then
-				MsgBox(global_text.HostCreateEditFail, vbExclamation)
+			If Not hostFile.추가(frmHE.txtIP.Texts, frmHE.txtHost.Texts, frmHE.txtComment.Texts, frmHE.btnActive.Checked) Then
+				MsgBox(My.Resources.HostCreateEditFail, vbExclamation)
 				Exit Sub
 			End If
 		End If
@@ -38,8 +38,8 @@ Public Class frmHosts
 			frmHE.btnActive.Checked = row.Cells(0).Value
 
 			If frmHE.ShowDialog(Me) = DialogResult.OK Then
-				If Not hostFile.Edit(frmHE.indx, frmHE.txtIP.Texts, frmHE.txtHost.Texts, frmHE.txtComment.Texts, frmHE.btnActive.Checked) Then
-					MsgBox(global_text.HostCreateEditFail, vbExclamation)
+				If Not hostFile.수정(frmHE.indx, frmHE.txtIP.Texts, frmHE.txtHost.Texts, frmHE.txtComment.Texts, frmHE.btnActive.Checked) Then
+					MsgBox(My.Resources.HostCreateEditFail, vbExclamation)
 				End If
 			End If
 		Catch ex As Exception
@@ -51,28 +51,26 @@ Public Class frmHosts
 		If dgvHosts.SelectedRows.Count = 0 Then
 			Exit Sub
 		End If
-		If MessageBox.Show(global_text.Hosts_Confirm_Delete, global_text.Confirm, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
+		If MessageBox.Show(My.Resources.Hosts_Confirm_Delete, My.Resources.Confirm, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
 			Exit Sub
 		End If
 
 		For Each row As DataGridViewRow In dgvHosts.SelectedRows
-			hostFile.Delete(row.Cells(0).Value)
-
-			dgvHosts.Rows.RemoveAt(row.Index)
+			hostFile.삭제(row.Cells(1).Value)
 		Next
 	End Sub
 
 	Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
-		If hostFile.Save Then
-			MsgBox(global_text.HostSaved, vbInformation)
+		If hostFile.저장 Then
+			MsgBox(My.Resources.HostSaved, vbInformation)
 			' The settings keep timestamp and size only after Save succeeds, so a failed save
 			' leaves them unchanged.
-			global_setting.Components.Hosts.Timestamp = hostFile.timeStamp
-			global_setting.Components.Hosts.Size = hostFile.size
-			global_setting.Save()
-			lblLastUpdate.Text = global_text.LastUpdate + " - " + hostFile.timeStamp
+			Settings.Current.Hosts.Timestamp = hostFile.수정시각
+			Settings.Current.Hosts.Size = hostFile.크기
+			Settings.SaveSettings()
+			lblLastUpdate.Text = My.Resources.LastUpdate + " - " + hostFile.수정시각
 		Else
-			MsgBox(global_text.HostSaveFail, vbCritical)
+			MsgBox(My.Resources.HostSaveFail, vbCritical)
 		End If
 	End Sub
 

@@ -31,18 +31,18 @@ Public Class frmInterface
     ''' leaves the switch at its designer default.
     ''' </summary>
     Private Sub LoadInterfaceTab(sender As Object, e As EventArgs) Handles Me.Load
-        If Common.RegistryHelper.ValueEquals(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.TaskbarAnimationValue(), 0) Then btnTaskbarAnimation.Checked = True
-        If Common.RegistryHelper.ValueEquals(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.WindowAnimationKey(), Literals.Table.WindowAnimationValue(), 0) Then btnWindowAnimation.Checked = True
+        If AppModules.RegistryHelper.ValueEquals(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.TaskbarAnimationValue(), 0) Then btnTaskbarAnimation.Checked = True
+        If AppModules.RegistryHelper.ValueEquals(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.WindowAnimationKey(), Literals.Table.WindowAnimationValue(), 0) Then btnWindowAnimation.Checked = True
         ' Checked only when the value is 3, which is what the on branch writes. Any other value
         ' reads as off.
-        If Common.RegistryHelper.GetValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.VisualEffectsKey(), Literals.Table.VisualEffectsValue()) = 3 Then btnVisualEffects.Checked = True
-        If Common.RegistryHelper.ValueEquals(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.TaskbarPreviewKey(), Literals.Table.TaskbarPreviewValue(), 0) Then btnTaskbarPreview.Checked = True
+        If AppModules.RegistryHelper.GetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.VisualEffectsKey(), Literals.Table.VisualEffectsValue()) = 3 Then btnVisualEffects.Checked = True
+        If AppModules.RegistryHelper.ValueEquals(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.TaskbarPreviewKey(), Literals.Table.TaskbarPreviewValue(), 0) Then btnTaskbarPreview.Checked = True
         ' Only the Explorer settings copy is read. The policy-key copies written by the handler
         ' are not consulted.
-        If Common.RegistryHelper.GetValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.ThumbnailCacheValue()) = 1 Then btnThumbnailCache.Checked = True
+        If AppModules.RegistryHelper.GetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.ThumbnailCacheValue()) = 1 Then btnThumbnailCache.Checked = True
         ' This reads inverted: 0 (transparency disabled) shows as checked, matching the on branch
         ' of the handler.
-        If Common.RegistryHelper.GetValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.TransparencyKey(), Literals.Table.TransparencyValue()) = 0 Then btnTransparency.Checked = True
+        If AppModules.RegistryHelper.GetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.TransparencyKey(), Literals.Table.TransparencyValue()) = 0 Then btnTransparency.Checked = True
 
         ' Walks only the form's direct children. All six switches sit there, while Panel1 holds
         ' only a label and the button. A switch moved into a container would not be tracked.
@@ -60,13 +60,13 @@ Public Class frmInterface
     Private Sub btnTaskbarAnimation_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTaskbarAnimation.CheckedChanged
         If colorinprogress = False Then
             If btnTaskbarAnimation.Checked Then
-                Common.RegistryHelper.SetValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.TaskbarAnimationValue(), RegistryValueKind.DWord, 0)
+                AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.TaskbarAnimationValue(), RegistryValueKind.DWord, 0)
             Else
                 ' Off removes the value rather than writing a nonzero one. Load then finds no 0
                 ' and shows the switch as off.
-                Common.RegistryHelper.DeleteValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.TaskbarAnimationValue())
+                AppModules.RegistryHelper.DeleteValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.TaskbarAnimationValue())
             End If
-            Common.Configuration.AppConfig.Current.UI.TaskbarAnimation = btnTaskbarAnimation.Checked
+            Settings.Current.UI.TaskbarAnimation = btnTaskbarAnimation.Checked
         End If
     End Sub
 
@@ -75,41 +75,41 @@ Public Class frmInterface
             If btnTaskbarPreview.Checked Then
                 ' Load checks only the preview value, so the delay value does not affect the
                 ' switch state shown.
-                Common.RegistryHelper.SetValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.TaskbarPreviewDelayValue(), RegistryValueKind.DWord, 50000)
-                Common.RegistryHelper.SetValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.TaskbarPreviewKey(), Literals.Table.TaskbarPreviewValue(), RegistryValueKind.DWord, 0)
+                AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.TaskbarPreviewDelayValue(), RegistryValueKind.DWord, 50000)
+                AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.TaskbarPreviewKey(), Literals.Table.TaskbarPreviewValue(), RegistryValueKind.DWord, 0)
             Else
-                Common.RegistryHelper.DeleteValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.TaskbarPreviewDelayValue())
-                Common.RegistryHelper.DeleteValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.TaskbarPreviewKey(), Literals.Table.TaskbarPreviewValue())
+                AppModules.RegistryHelper.DeleteValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.TaskbarPreviewDelayValue())
+                AppModules.RegistryHelper.DeleteValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.TaskbarPreviewKey(), Literals.Table.TaskbarPreviewValue())
             End If
-            Common.Configuration.AppConfig.Current.UI.TaskbarPreview = btnTaskbarPreview.Checked
+            Settings.Current.UI.TaskbarPreview = btnTaskbarPreview.Checked
         End If
     End Sub
 
     Private Sub btnWindowAnimation_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWindowAnimation.CheckedChanged
         If colorinprogress = False Then
             If btnWindowAnimation.Checked Then
-                Common.RegistryHelper.SetValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.WindowAnimationKey(), Literals.Table.WindowAnimationValue(), RegistryValueKind.DWord, 0)
+                AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.WindowAnimationKey(), Literals.Table.WindowAnimationValue(), RegistryValueKind.DWord, 0)
             Else
-                Common.RegistryHelper.DeleteValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.WindowAnimationKey(), Literals.Table.WindowAnimationValue())
+                AppModules.RegistryHelper.DeleteValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.WindowAnimationKey(), Literals.Table.WindowAnimationValue())
             End If
-            Common.Configuration.AppConfig.Current.UI.WindowAnimation = btnWindowAnimation.Checked
+            Settings.Current.UI.WindowAnimation = btnWindowAnimation.Checked
         End If
     End Sub
 
     Private Sub btnVisualEffects_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVisualEffects.CheckedChanged
         If colorinprogress = False Then
             If btnVisualEffects.Checked Then
-                Common.RegistryHelper.SetValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.VisualEffectsKey(), Literals.Table.VisualEffectsValue(), RegistryValueKind.DWord, 3)
-                Common.RegistryHelper.SetValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.VisualEffectsOnFlag(), RegistryValueKind.DWord, 1)
-                Common.RegistryHelper.SetValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.VisualEffectsOffFlag(), RegistryValueKind.DWord, 0)
-                Common.RegistryHelper.SetValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.VisualEffectsMaskKey(), Literals.Table.VisualEffectsMaskValue(), RegistryValueKind.Binary, New Byte() _
+                AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.VisualEffectsKey(), Literals.Table.VisualEffectsValue(), RegistryValueKind.DWord, 3)
+                AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.VisualEffectsOnFlag(), RegistryValueKind.DWord, 1)
+                AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.VisualEffectsOffFlag(), RegistryValueKind.DWord, 0)
+                AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.VisualEffectsMaskKey(), Literals.Table.VisualEffectsMaskValue(), RegistryValueKind.Binary, New Byte() _
                 {&H9C, &H32, &H3, &H80, &H10, &H0, &H0, &H0})
             Else
-                Common.RegistryHelper.SetValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.VisualEffectsKey(), Literals.Table.VisualEffectsValue(), RegistryValueKind.DWord, 0)
-                Common.RegistryHelper.SetValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.VisualEffectsOnFlag(), RegistryValueKind.DWord, 0)
-                Common.RegistryHelper.SetValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.VisualEffectsOffFlag(), RegistryValueKind.DWord, 1)
+                AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.VisualEffectsKey(), Literals.Table.VisualEffectsValue(), RegistryValueKind.DWord, 0)
+                AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.VisualEffectsOnFlag(), RegistryValueKind.DWord, 0)
+                AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.VisualEffectsOffFlag(), RegistryValueKind.DWord, 1)
             End If
-            Common.Configuration.AppConfig.Current.UI.OptimizeVisualEffects = btnVisualEffects.Checked
+            Settings.Current.UI.OptimizeVisualEffects = btnVisualEffects.Checked
         End If
     End Sub
 
@@ -118,28 +118,28 @@ Public Class frmInterface
             If btnThumbnailCache.Checked Then
                 ' The same pair of values goes to both the Explorer settings key and the policy
                 ' key: 1 for on, 0 for off.
-                Common.RegistryHelper.SetValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.ThumbnailCacheValue(), RegistryValueKind.DWord, 1)
-                Common.RegistryHelper.SetValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.ThumbnailCacheNetworkValue(), RegistryValueKind.DWord, 1)
-                Common.RegistryHelper.SetValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.ThumbnailCachePolicyKey(), Literals.Table.ThumbnailCacheValue(), RegistryValueKind.DWord, 1)
-                Common.RegistryHelper.SetValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.ThumbnailCachePolicyKey(), Literals.Table.ThumbnailCacheNetworkValue(), RegistryValueKind.DWord, 1)
+                AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.ThumbnailCacheValue(), RegistryValueKind.DWord, 1)
+                AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.ThumbnailCacheNetworkValue(), RegistryValueKind.DWord, 1)
+                AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.ThumbnailCachePolicyKey(), Literals.Table.ThumbnailCacheValue(), RegistryValueKind.DWord, 1)
+                AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.ThumbnailCachePolicyKey(), Literals.Table.ThumbnailCacheNetworkValue(), RegistryValueKind.DWord, 1)
             Else
-                Common.RegistryHelper.SetValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.ThumbnailCacheValue(), RegistryValueKind.DWord, 0)
-                Common.RegistryHelper.SetValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.ThumbnailCacheNetworkValue(), RegistryValueKind.DWord, 0)
-                Common.RegistryHelper.SetValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.ThumbnailCachePolicyKey(), Literals.Table.ThumbnailCacheValue(), RegistryValueKind.DWord, 0)
-                Common.RegistryHelper.SetValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.ThumbnailCachePolicyKey(), Literals.Table.ThumbnailCacheNetworkValue(), RegistryValueKind.DWord, 0)
+                AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.ThumbnailCacheValue(), RegistryValueKind.DWord, 0)
+                AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.ThumbnailCacheNetworkValue(), RegistryValueKind.DWord, 0)
+                AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.ThumbnailCachePolicyKey(), Literals.Table.ThumbnailCacheValue(), RegistryValueKind.DWord, 0)
+                AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.ThumbnailCachePolicyKey(), Literals.Table.ThumbnailCacheNetworkValue(), RegistryValueKind.DWord, 0)
             End If
-            Common.Configuration.AppConfig.Current.UI.ThumbnailCache = btnThumbnailCache.Checked
+            Settings.Current.UI.ThumbnailCache = btnThumbnailCache.Checked
         End If
     End Sub
 
     Private Sub btnTransparency_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTransparency.CheckedChanged
         If colorinprogress = False Then
             If btnTransparency.Checked Then
-                Common.RegistryHelper.SetValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.TransparencyKey(), Literals.Table.TransparencyValue(), RegistryValueKind.DWord, 0)
+                AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.TransparencyKey(), Literals.Table.TransparencyValue(), RegistryValueKind.DWord, 0)
             Else
-                Common.RegistryHelper.SetValue(Common.RegistryHelper.Hive.CurrentUser, Literals.Table.TransparencyKey(), Literals.Table.TransparencyValue(), RegistryValueKind.DWord, 1)
+                AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.TransparencyKey(), Literals.Table.TransparencyValue(), RegistryValueKind.DWord, 1)
             End If
-            Common.Configuration.AppConfig.Current.UI.Transparency = btnTransparency.Checked
+            Settings.Current.UI.Transparency = btnTransparency.Checked
         End If
     End Sub
 

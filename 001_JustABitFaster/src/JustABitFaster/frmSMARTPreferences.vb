@@ -7,25 +7,25 @@ Imports Bunifu.Utils
 
 Namespace JustABitFaster
 ''' <summary>
-''' Edits the drive-health alert settings held in Justabit.DriveHealth. Load copies them into the
+''' Edits the drive-health alert settings held in Settings.Current.DriveHealth. Load copies them into the
 ''' controls and Closing copies them back, so both handlers must list the same fields.
 ''' </summary>
 Public Class frmSMARTPreferences
 
     Private Sub frmSMARTPreferences_Closing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles MyBase.Closing
-        Justabit.DriveHealth.HDDTemperatureAlert = CInt(txtHDDTemp.Text)
-        Justabit.DriveHealth.SSDTemperatureAlert = CInt(txtSSDTemp.Text)
-        Justabit.DriveHealth.HealthAlertEmail = btnSMARTEmailNotify.Checked
-        Justabit.DriveHealth.TemperatureAlertEmail = btnTempEmailNotify.Checked
-        Justabit.DriveHealth.EmailServer = txtServer.Text
-        Justabit.DriveHealth.EmailPort = txtPort.Text
-        Justabit.DriveHealth.EmailUsername = txtUsername.Text
-        Justabit.DriveHealth.EmailPassword = txtPassword.Text
-        Justabit.DriveHealth.EmailRecipient = txtRecipient.Text
-        Justabit.DriveHealth.EmailSender = txtSender.Text
+        Settings.Current.DriveHealth.HDDTemperatureAlert = CInt(txtHDDTemp.Text)
+        Settings.Current.DriveHealth.SSDTemperatureAlert = CInt(txtSSDTemp.Text)
+        Settings.Current.DriveHealth.HealthAlertEmail = btnSMARTEmailNotify.Checked
+        Settings.Current.DriveHealth.TemperatureAlertEmail = btnTempEmailNotify.Checked
+        Settings.Current.DriveHealth.EmailServer = txtServer.Text
+        Settings.Current.DriveHealth.EmailPort = txtPort.Text
+        Settings.Current.DriveHealth.EmailUsername = txtUsername.Text
+        Settings.Current.DriveHealth.EmailPassword = txtPassword.Text
+        Settings.Current.DriveHealth.EmailRecipient = txtRecipient.Text
+        Settings.Current.DriveHealth.EmailSender = txtSender.Text
 
         ' All fields are assigned before SavePreferences, so the whole set is persisted together.
-        PreferenceManager.SavePreferences()
+        Settings.SaveSettings()
     End Sub
 
     Private Sub frmSMARTPreferences_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyDown
@@ -35,16 +35,16 @@ Public Class frmSMARTPreferences
     End Sub
 
     Private Sub frmSMARTPreferences_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        txtHDDTemp.Text = Justabit.DriveHealth.HDDTemperatureAlert
-        txtSSDTemp.Text = Justabit.DriveHealth.SSDTemperatureAlert
-        btnSMARTEmailNotify.Checked = Justabit.DriveHealth.HealthAlertEmail
-        btnTempEmailNotify.Checked = Justabit.DriveHealth.TemperatureAlertEmail
-        txtServer.Text = Justabit.DriveHealth.EmailServer
-        txtPort.Text = Justabit.DriveHealth.EmailPort
-        txtUsername.Text = Justabit.DriveHealth.EmailUsername
-        txtPassword.Text = Justabit.DriveHealth.EmailPassword
-        txtRecipient.Text = Justabit.DriveHealth.EmailRecipient
-        txtSender.Text = Justabit.DriveHealth.EmailSender
+        txtHDDTemp.Text = Settings.Current.DriveHealth.HDDTemperatureAlert
+        txtSSDTemp.Text = Settings.Current.DriveHealth.SSDTemperatureAlert
+        btnSMARTEmailNotify.Checked = Settings.Current.DriveHealth.HealthAlertEmail
+        btnTempEmailNotify.Checked = Settings.Current.DriveHealth.TemperatureAlertEmail
+        txtServer.Text = Settings.Current.DriveHealth.EmailServer
+        txtPort.Text = Settings.Current.DriveHealth.EmailPort
+        txtUsername.Text = Settings.Current.DriveHealth.EmailUsername
+        txtPassword.Text = Settings.Current.DriveHealth.EmailPassword
+        txtRecipient.Text = Settings.Current.DriveHealth.EmailRecipient
+        txtSender.Text = Settings.Current.DriveHealth.EmailSender
 
     End Sub
 

@@ -105,6 +105,8 @@ Public Class InstancesWatcherForm
                                                                    End Try
                                                                End Sub))
 
+        ' A Task starts only once, so a replacement (called from the watchdog) is started here.
+        If _startTask.Status <> TaskStatus.Created Then _processes.Start("JinxBot") : _processes.StartStatusCheck() : Return
         _startTask.Start()
         _watchdogTask.Start()
     End Sub

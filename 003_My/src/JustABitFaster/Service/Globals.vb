@@ -65,6 +65,7 @@ Public Module Globals
             Dim responseStream As IO.Stream = response.GetResponseStream()
             Dim reader As New IO.StreamReader(responseStream)
             Dim responseFromServer As String = reader.ReadToEnd()
+            response.Close()
         Catch
         End Try
         Return True

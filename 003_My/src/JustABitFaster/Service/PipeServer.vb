@@ -22,14 +22,16 @@ Public Class PipeServer
     End Sub
 
     Private Sub AcceptClients()
+        Dim pipe As New NamedPipeServerStream(_name, PipeDirection.Out, NamedPipeServerStream.MaxAllowedServerInstances)
         While True
-            Using pipe As New NamedPipeServerStream(_name, PipeDirection.Out)
-                pipe.WaitForConnection()
-                SyncLock _clientGone
-                    _writer = New StreamWriter(pipe, New Text.UTF8Encoding(False)) With {.AutoFlush = True}
-                End SyncLock
-                _clientGone.WaitOne()
-            End Using
+            pipe.WaitForConnection()
+            _writer = New StreamWriter(pipe, New Text.UTF8Encoding(False)) With {.AutoFlush = True}
+            _clientGone.WaitOne()
+            ' The next instance is made before the old one closes, so a notifier that is already
+            ' connecting is kept.
+            Dim gone As NamedPipeServerStream = pipe
+            pipe = New NamedPipeServerStream(_name, PipeDirection.Out, NamedPipeServerStream.MaxAllowedServerInstances)
+            gone.Dispose()
         End While
     End Sub
 
