@@ -1,7 +1,7 @@
 # Local SMTP server for the tests (python3-aiosmtpd): login "user"/"secret" on localhost:PORT, no TLS.
 # Prints "ready", then one line per message received: its subject. Ends when its input closes.
-import sys, email, warnings
-warnings.simplefilter("ignore")
+import sys, email, logging
+logging.disable(logging.CRITICAL)
 from aiosmtpd.controller import Controller
 from aiosmtpd.smtp import AuthResult
 
