@@ -83,7 +83,7 @@ Public Class BunifuMetroTextbox
     End Sub
 End Class
 
-''' <summary>A check box drawn as a rounded switch: OnColor/OffColor behind, OnFont/OffFont the knob.</summary>
+''' <summary>A check box that toggles; the switch's colours are kept, not drawn.</summary>
 Public Class BunifuiOSSwitch
     Inherits CheckBox
 
@@ -91,30 +91,6 @@ Public Class BunifuiOSSwitch
     Public Property OffColor As Color = Color.Gray
     Public Property OnFont As Color = Color.WhiteSmoke
     Public Property OffFont As Color = Color.WhiteSmoke
-
-    Public Sub New()
-        Size = New Size(45, 22)
-    End Sub
-
-    Protected Overrides Sub OnCheckedChanged(e As EventArgs)
-        Invalidate()
-        MyBase.OnCheckedChanged(e)
-    End Sub
-
-    Protected Overrides Sub OnPaint(e As PaintEventArgs)
-        Dim g As Graphics = e.Graphics
-        Dim h As Integer = Height - 1
-        Dim w As Integer = Width - 1
-        g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
-        g.Clear(If(Parent Is Nothing, BackColor, Parent.BackColor))
-        Using path As New Drawing2D.GraphicsPath, back As New SolidBrush(If(Checked, OnColor, OffColor)), knob As New SolidBrush(If(Checked, OnFont, OffFont))
-            path.AddArc(0, 0, h, h, 90, 180)
-            path.AddArc(w - h, 0, h, h, 270, 180)
-            path.CloseFigure()
-            g.FillPath(back, path)
-            g.FillEllipse(knob, If(Checked, w - h + 2, 2), 2, h - 4, h - 4)
-        End Using
-    End Sub
 End Class
 
 End Namespace

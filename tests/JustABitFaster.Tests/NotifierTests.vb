@@ -16,14 +16,14 @@ Public Class NotifierTests
 
     ''' <summary>N1, N2: a message from the service becomes a toast titled by its command, with the resource text
     ''' it names filled in; lines that are not a message show none.</summary>
-    <Fact> Public Sub ServiceMessageShowsToast()
+    <Fact> Public Sub N1_N2_ServiceMessageShowsAToast()
         StartTray()
         Send("not json", "JinxBot is running.", Alert)
         Assert.Equal(Shown, NextToast())
     End Sub
 
     ''' <summary>N1: when the service's end of the pipe goes, the watchdog starts a new watcher that hears it.</summary>
-    <Fact> Public Sub WatcherComesBackAfterServiceGoes()
+    <Fact> Public Sub N1_WatcherComesBackAfterTheServiceGoes()
         StartTray()
         Send()
         Stale = Member(SmartMonitor.Core.Pipe, "_writer")
@@ -33,7 +33,7 @@ Public Class NotifierTests
     End Sub
 
     ''' <summary>N3: the tray menu's first item shows the last message again.</summary>
-    <Fact> Public Sub TrayMenuShowsLastMessageAgain()
+    <Fact> Public Sub N3_TrayMenuShowsTheLastMessageAgain()
         StartTray()
         Send(Alert)
         Assert.Equal(Shown, NextToast())
@@ -41,16 +41,24 @@ Public Class NotifierTests
         Assert.Equal(Shown, NextToast())
     End Sub
 
-    ''' <summary>N2: a toast given a timeout closes itself after it.</summary>
-    <Fact> Public Sub ToastClosesItselfAfterItsTimeout()
+    ''' <summary>N2: a toast given a timeout closes itself after it. Mono's WindowsFormsSynchronizationContext
+    ''' posts to the thread that made it first (the notifier's main thread), so the toast's thread is made that one.</summary>
+    <Fact> Public Sub N2_ToastClosesItselfAfterItsTimeout()
+        Dim post = GetType(WindowsFormsSynchronizationContext).GetField("invoke_control", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Dim kept = post.GetValue(Nothing)
         Dim clock = Stopwatch.StartNew()
         Dim shown As New Threading.Thread(Sub()
+                                              Dim here As New Control()
+                                              here.CreateControl()
+                                              post.SetValue(Nothing, here)
                                               Using toast As New Toast With {.DismissTimeoutSeconds = 1}
                                                   toast.ShowDialog()
                                               End Using
-                                          End Sub)
+                                          End Sub) With {.IsBackground = True}
         shown.Start()
-        Assert.True(shown.Join(10000))
+        Dim closed = shown.Join(10000)
+        post.SetValue(Nothing, kept)
+        Assert.True(closed)
         Assert.InRange(clock.ElapsedMilliseconds, 1000, 10000)
     End Sub
 
@@ -68,7 +76,7 @@ Public Class NotifierTests
                                               Dim only = CType(Member(Tray, "_instanceMutex"), Threading.Mutex)
                                               only.ReleaseMutex()
                                               only.Dispose()
-                                          End Sub)
+                                          End Sub) With {.IsBackground = True}
         TrayThread.Start()
         Assert.True(loaded.Wait(10000))
     End Sub
@@ -111,6 +119,13 @@ Public Class NotifierTests
             Threading.Thread.Sleep(50)
         Next
         Return "no toast"
+    End Function
+
+    ''' <summary>A non-public field or property of a product object, read where its code keeps it to itself.</summary>
+    Private Shared Function Member(o As Object, name As String) As Object
+        Const flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim field = o.GetType().GetField(name, flags)
+        Return If(field IsNot Nothing, field.GetValue(o), o.GetType().GetProperty(name, flags).GetValue(o))
     End Function
 End Class
 End Namespace

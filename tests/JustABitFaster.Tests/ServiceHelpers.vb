@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.IO.Pipes
-Imports System.Reflection
 Imports JustABitFaster.Service
 
 Namespace JustABitFaster.Tests
@@ -26,13 +25,6 @@ Friend Module Host
             Threading.Thread.Sleep(100)
         Next
         Return True
-    End Function
-
-    ''' <summary>A non-public field or property of a product object, read where its code keeps it to itself.</summary>
-    Public Function Member(o As Object, name As String) As Object
-        Const flags = BindingFlags.NonPublic Or BindingFlags.Instance
-        Dim field = o.GetType().GetField(name, flags)
-        Return If(field IsNot Nothing, field.GetValue(o), o.GetType().GetProperty(name, flags).GetValue(o))
     End Function
 End Module
 

@@ -8,7 +8,7 @@ Public Class ServiceTests
     Private Const Command As String = "ShowInstancesWachterForm"
 
     ''' <summary>S1: the start is logged, Quartz runs the SMART check, the cleaner is timed and the pipe serves.</summary>
-    <Fact> Public Sub StartLogsSchedulesAndServesThePipe()
+    <Fact> Public Sub S1_StartLogsSchedulesAndServesThePipe()
         Host.Start()
         Dim log = File.ReadAllText(Host.Log)
         Assert.Contains("Service started, version", log)
@@ -19,7 +19,7 @@ Public Class ServiceTests
         End Using
     End Sub
 
-    <Fact> Public Sub TrimLogKeepsTheNewest500Lines()
+    <Fact> Public Sub S1_TrimLogKeepsTheNewest500Lines()
         Host.Start()
         Dim kept = File.ReadAllText(Host.Log)
         Try
@@ -34,7 +34,7 @@ Public Class ServiceTests
 
     ''' <summary>S2: one alert per firing rule, logged, sent to the notifier and e-mailed; none for the drive
     ''' exactly at its limit.</summary>
-    <Fact> Public Sub SmartCheckAlertsLogsSendsAndMails()
+    <Fact> Public Sub S2_SmartCheckAlertsLogsSendsAndMails()
         Host.Start()
         Using smtp As New LocalSmtp(), pipe As New ServicePipe()
             Settings.Current = New Settings
@@ -57,7 +57,7 @@ Public Class ServiceTests
 
     ''' <summary>S2's health rules: NVMe attributes 1 (not zero), 3 (below 60, or unreadable) and 5 (above 80);
     ''' other drives' 5, 187 and 196 (not zero); the drive's failing flag. Temperatures are not checked when off.</summary>
-    <Fact> Public Sub SmartHealthRulesByDriveKind()
+    <Fact> Public Sub S2_HealthRulesByDriveKind()
         Host.Start()
         Settings.Current = New Settings
         Settings.Current.Monitoring.DriveHealth = True
@@ -77,7 +77,7 @@ Public Class ServiceTests
 
     ''' <summary>S2's error paths: an unreadable report, a refused mail login and mail settings left empty are
     ''' logged, and the check goes on.</summary>
-    <Fact> Public Sub SmartCheckErrorsAreLogged()
+    <Fact> Public Sub S2_ErrorsAreLoggedAndTheCheckGoesOn()
         Host.Start()
         Using smtp As New LocalSmtp()
             Settings.Current = New Settings
@@ -105,7 +105,7 @@ Public Class ServiceTests
     End Function
 
     ''' <summary>S3: the cleaner's run empties an additional location chosen in the preferences.</summary>
-    <Fact> Public Sub CleanerRunEmptiesAdditionalLocation()
+    <Fact> Public Sub S3_CleanerRunEmptiesAnAdditionalLocation()
         Host.Start()
         Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString())).FullName
         File.WriteAllText(Path.Combine(folder, "a.tmp"), "0123456789")
@@ -118,12 +118,12 @@ Public Class ServiceTests
         Assert.EndsWith(vbTab & "Cleaner run: 30 B found", File.ReadAllLines(Host.Log).Last())
     End Sub
 
-    <Fact> Public Sub FormatSizeUsesStepsOf1024()
+    <Fact> Public Sub S3_FormatSizeUsesStepsOf1024()
         Assert.Equal({"0 B", "1023 B", "1.5 KB", "-3 GB"}, {0L, 1023L, 1536L, -3221225472L}.Select(Function(n) DiskCleaner.FormatSize(n)))
     End Sub
 
     ''' <summary>S4: an error report is posted to the report address.</summary>
-    <Fact> Public Sub SendReportPostsToReportAddress()
+    <Fact> Public Sub S4_SendReportPostsToTheReportAddress()
         Dim server As New Net.HttpListener()
         server.Prefixes.Add("http://localhost:5080/")
         server.Start()
