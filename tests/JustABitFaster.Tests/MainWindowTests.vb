@@ -7,10 +7,10 @@ Imports Xunit
 Namespace Tests001
 ''' <summary>
 ''' Each body runs on its own UI thread with fresh settings and no licence file; dialogs that open
-''' are answered (Yes / closed), their texts or form names put in the list handed in.
+''' are answered (Yes / closed), their texts or form names listed.
 ''' </summary>
 Public Module Gui
-    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic
+    Public Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic
 
     Public Sub Run(body As Action(Of List(Of String)))
         Dim failure As Exception = Nothing
@@ -48,7 +48,7 @@ Public Module Gui
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
-    ''' <summary>Other tests may keep windows on their threads.</summary>
+    ''' <summary>Other tests may keep windows open.</summary>
     Private Function OwnForms() As List(Of Form)
         Return Application.OpenForms.Cast(Of Form).Where(Function(o) Not o.InvokeRequired).ToList()
     End Function
@@ -136,8 +136,9 @@ Public Class LoopbackServer
     Public Shared Function FreeAddress() As String
         Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
         probe.Start()
+        Dim port = CType(probe.LocalEndpoint, IPEndPoint).Port
         probe.Stop()
-        Return "http://localhost:" & CType(probe.LocalEndpoint, IPEndPoint).Port & "/"
+        Return "http://localhost:" & port & "/"
     End Function
 
     Public Sub New(answer As Func(Of String, String), Optional address As String = Nothing)

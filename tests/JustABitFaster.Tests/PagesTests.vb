@@ -5,7 +5,7 @@ Imports Xunit
 
 Namespace Tests001
 Public Class PagesTests
-    ''' <summary>A folder in the run's private home with a file of that size.</summary>
+    ''' <summary>In the run's private home.</summary>
     Private Shared Function NewFolder(Optional bytes As Integer = 1) As String
         Dim folder = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
@@ -213,8 +213,8 @@ Public Class PagesTests
         End Sub)
     End Sub
 
-    ''' <summary>Keys are hidden strings: handlers still record the SSD section, saved via frmMain.switch_Click.
-    ''' Prefetch is left out: its handler lists a hidden folder.</summary>
+    ''' <summary>Keys are hidden: handlers still record the SSD section, saved via frmMain.switch_Click.
+    ''' Prefetch is left out (it lists a hidden folder).</summary>
     <Fact>
     Public Sub M7_SsdSwitchesRecordTheSsdSection()
         Gui.Run(Sub(shown)
@@ -256,7 +256,7 @@ Public Class PagesTests
 
             For Each name In {"linkCleanerPreferences", "linkDiskTempPreferences", "linkDiskHealthPreferences"}
                 Dim link = Gui.Find(Of LinkLabel)(page, name)
-                GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+                GetType(LinkLabel).GetMethod("OnLinkClicked", Gui.Flags).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
             Next
             Assert.Equal({"frmCleanerPreferences", "frmSMARTPreferences", "frmSMARTPreferences"}, shown)
 
