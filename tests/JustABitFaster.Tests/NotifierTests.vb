@@ -47,7 +47,7 @@ Public Class NotifierTests
         Dim post = GetType(WindowsFormsSynchronizationContext).GetField("invoke_control", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
         Dim kept = post.GetValue(Nothing)
         Dim clock = Stopwatch.StartNew()
-        Dim shown As New Threading.Thread(Sub()
+        Dim showing As New Threading.Thread(Sub()
                                               Dim here As New Control()
                                               here.CreateControl()
                                               post.SetValue(Nothing, here)
@@ -55,8 +55,8 @@ Public Class NotifierTests
                                                   toast.ShowDialog()
                                               End Using
                                           End Sub) With {.IsBackground = True}
-        shown.Start()
-        Dim closed = shown.Join(10000)
+        showing.Start()
+        Dim closed = showing.Join(10000)
         post.SetValue(Nothing, kept)
         Assert.True(closed)
         Assert.InRange(clock.ElapsedMilliseconds, 1000, 10000)
@@ -111,9 +111,7 @@ Public Class NotifierTests
                                                  CType(toast.Controls.Find("btnFormClose", True)(0), Button).PerformClick()
                                                  Return s
                                              End Function))
-                While Not toast.IsDisposed
-                    Threading.Thread.Sleep(10)
-                End While
+                Threading.SpinWait.SpinUntil(Function() toast.IsDisposed, 5000)
                 Return text
             End If
             Threading.Thread.Sleep(50)

@@ -13,7 +13,7 @@ Friend Module Host
     End Sub
 
     ''' <summary>Monitoring on as a licensed copy sets it (on a settings object of its own): the SMART check,
-    ''' which logs its runs in debug mode and is waited for, and the cleaner every 60 minutes.</summary>
+    ''' which logs its runs in debug mode and whose first run is waited for, and the cleaner every 60 minutes.</summary>
     Private Function StartOnce() As Boolean
         Settings.Current = New Settings
         Settings.Current.Monitoring.DriveHealth = True
@@ -24,6 +24,8 @@ Friend Module Host
             If File.ReadAllText(Log).Contains("SMART check started.") Then Exit For
             Threading.Thread.Sleep(100)
         Next
+        ' Once it has run the check, Quartz's scheduler is stopped: under Mono its thread can hold the run's exit.
+        Quartz.Impl.StdSchedulerFactory.GetDefaultScheduler().Result.Shutdown().Wait()
         Return True
     End Function
 End Module

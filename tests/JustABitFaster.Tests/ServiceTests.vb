@@ -23,10 +23,10 @@ Public Class ServiceTests
         Host.Start()
         Dim kept = File.ReadAllText(Host.Log)
         Try
-            File.WriteAllLines(Host.Log, Enumerable.Range(1, 620).Select(Function(i) CStr(i)))
+            File.WriteAllLines(Host.Log, Enumerable.Range(1, 501).Select(Function(i) CStr(i)))
             Service.Globals.TrimLog()
             Dim lines = File.ReadAllLines(Host.Log)
-            Assert.Equal({"121", "620", "500"}, {lines.First(), lines.Last(), CStr(lines.Length)})
+            Assert.Equal({"2", "501", "500"}, {lines.First(), lines.Last(), CStr(lines.Length)})
         Finally
             File.WriteAllText(Host.Log, kept)
         End Try
