@@ -224,8 +224,8 @@ Public Class MainWindowTests
     End Sub
 
     ''' <summary>
-    ''' M5, M10: the hosts page cannot open here (hidden path). Clicked as a user does, the error is
-    ''' reported and the window goes on.
+    ''' M5, M10: the hosts page cannot open here (hidden path). Clicked as a user does, the hosts file's
+    ''' own error is reported, with its stack, and the window goes on.
     ''' </summary>
     <Fact>
     Public Sub M5_M10_HostsPageErrorIsReportedAndTheWindowGoesOn()
@@ -240,6 +240,8 @@ Public Class MainWindowTests
                                         End Sub)
                 Dim report = Uri.UnescapeDataString(server.Requests.Single().Replace("+", " "))
                 Assert.StartsWith("report version=", report)
+                Assert.Contains("&report=" & Assert.ThrowsAny(Of Exception)(Function() New 듧.호스트파일).Message, report)
+                Assert.Contains("호스트파일..ctor", report)
                 Assert.Contains("frmMain", report)
                 Assert.Empty(panel.Controls)
                 Assert.True(main.Visible)

@@ -26,7 +26,12 @@ Public Class frmMain
         page = Nothing
         If l_old IsNot Nothing Then l_old.Close()
         If page IsNot Nothing Then Return
-        page = CType(Activator.CreateInstance(t), Form)
+        ' A page constructor's own error goes on as itself, not wrapped by the reflection call.
+        Try
+            page = CType(Activator.CreateInstance(t), Form)
+        Catch ex As Reflection.TargetInvocationException
+            Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
+        End Try
         page.TopLevel = False
         page.FormBorderStyle = FormBorderStyle.None
         page.Dock = DockStyle.Fill
