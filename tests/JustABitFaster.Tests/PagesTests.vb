@@ -53,9 +53,11 @@ Public Class PagesTests
             Settings.Current.Cleaner.AdditionalLocations.AddRange({kept, cleaned})
             Dim page As New frmCleaner
             page.Show()
-            Dim grid = Gui.Find(Of DataGridView)(page, "dgvSources"), swipe = Gui.Find(Of Button)(page, "btnSwipe")
+            Dim grid = Gui.Find(Of DataGridView)(page, "dgvSources"), swipe = Gui.Find(Of Button)(page, "btnSwipe"), prefs = Gui.Find(Of Button)(page, "btnPreferences")
             Dim size = Gui.Find(Of Label)(page, "lblSize"), unit = Gui.Find(Of Label)(page, "lblUnit")
-            Assert.True(Gui.Pump(Function() swipe.Enabled))
+            ' While a worker runs, neither button can start another.
+            Assert.False(swipe.Enabled Or prefs.Enabled)
+            Assert.True(Gui.Pump(Function() swipe.Enabled And prefs.Enabled))
             Assert.Equal({kept, cleaned}, Rows(grid).Select(Function(r) r.Cells(1).Value))
             Assert.Equal({"4", "KB"}, {size.Text, unit.Text})
             Gui.Raise(page, "dgvSources_CellContentClick", New DataGridViewCellEventArgs(0, 0))
@@ -63,14 +65,16 @@ Public Class PagesTests
 
             swipe.PerformClick()
             Assert.Equal({Gui.Res("Swipe")}, shown)
-            Assert.True(Gui.Pump(Function() swipe.Enabled))
+            Assert.False(swipe.Enabled Or prefs.Enabled)
+            Assert.True(Gui.Pump(Function() swipe.Enabled And prefs.Enabled))
             Assert.True(IO.File.Exists(IO.Path.Combine(kept, "junk.tmp")))
             Assert.False(IO.File.Exists(IO.Path.Combine(cleaned, "junk.tmp")))
             Assert.Equal("1", size.Text)
 
-            Gui.Find(Of Button)(page, "btnPreferences").PerformClick()
+            prefs.PerformClick()
             Assert.Equal({Gui.Res("Swipe"), "frmCleanerPreferences"}, shown)
-            Assert.True(Gui.Pump(Function() grid.DataSource IsNot Nothing))
+            Assert.False(swipe.Enabled Or prefs.Enabled)
+            Assert.True(Gui.Pump(Function() grid.DataSource IsNot Nothing And prefs.Enabled))
             Assert.Equal(2, grid.Rows.Count)
         End Sub)
     End Sub
@@ -173,14 +177,24 @@ Public Class PagesTests
 
     <Fact>
     Public Sub M6_InterfaceSwitchesWriteTheRegistryAndAreReadBack()
-        ' The keys as Windows has them (transparency on); RegistryHelper.SetValue only opens keys.
-        For Each key In {T.ExplorerSettingsKey(), T.TaskbarPreviewKey(), T.ThumbnailCachePolicyKey(), T.TransparencyKey(),
-                         T.VisualEffectsKey(), T.VisualEffectsMaskKey(), T.WindowAnimationKey()}
-            Registry.CurrentUser.CreateSubKey(key).Close()
-        Next
-        Registry.CurrentUser.OpenSubKey(T.TransparencyKey(), True).SetValue(T.TransparencyValue(), 1)
+        Dim keys = {T.ExplorerSettingsKey(), T.TaskbarPreviewKey(), T.ThumbnailCachePolicyKey(), T.TransparencyKey(),
+                    T.VisualEffectsKey(), T.VisualEffectsMaskKey(), T.WindowAnimationKey()}
         Dim value = Function(key As String, name As String) Registry.CurrentUser.OpenSubKey(key).GetValue(name)
         Gui.Run(Sub(shown)
+            ' No keys: no switch reads as on.
+            For Each key In keys
+                Registry.CurrentUser.DeleteSubKeyTree(key, False)
+            Next
+            Dim bare As New frmInterface
+            bare.Show()
+            Assert.All(bare.Controls.OfType(Of ToggleSwitch)(), Sub(s) Assert.False(s.Checked))
+            bare.Close()
+
+            ' The keys as Windows has them (transparency on); RegistryHelper.SetValue only opens keys.
+            For Each key In keys
+                Registry.CurrentUser.CreateSubKey(key).Close()
+            Next
+            Registry.CurrentUser.OpenSubKey(T.TransparencyKey(), True).SetValue(T.TransparencyValue(), 1)
             Dim page As New frmInterface
             page.Show()
             Gui.Find(Of Button)(page, "btnSetRecommended").PerformClick()
@@ -213,18 +227,18 @@ Public Class PagesTests
         End Sub)
     End Sub
 
-    ''' <summary>Keys are hidden: handlers still record the SSD section, saved via frmMain.switch_Click.
-    ''' Prefetch is left out (it lists a hidden folder).</summary>
+    ''' <summary>Keys are hidden: handlers still record the SSD section, saved via frmMain.switch_Click;
+    ''' Prefetch too, though the folder it empties (hidden) is missing.</summary>
     <Fact>
     Public Sub M7_SsdSwitchesRecordTheSsdSection()
         Gui.Run(Sub(shown)
             Dim page As New frmSSD
             page.Show()
-            For Each name In {"btnBootDefrag", "btnFastboot", "btnFsLastAccess", "btnFsShortNames", "btnFsTrim", "btnHibernate", "btnPagingExecutive", "btnSystemRestore"}
+            For Each name In {"btnBootDefrag", "btnFastboot", "btnFsLastAccess", "btnFsShortNames", "btnFsTrim", "btnHibernate", "btnPagingExecutive", "btnSystemRestore", "btnPrefetch"}
                 Gui.Find(Of ToggleSwitch)(page, name).Checked = True
             Next
             Dim ssd = Settings.Load().SSD
-            Assert.Equal({True, True, True, True, True, True, True, True, False},
+            Assert.Equal({True, True, True, True, True, True, True, True, True},
                          {ssd.BootDefrag, ssd.Fastboot, ssd.Timestamp, ssd.Shortnames, ssd.TRIM, ssd.Hibernation, ssd.KernelSwap, ssd.SystemProtection, ssd.Prefetch})
             Assert.True(Common.ChangeTracker.Shared.GetInstance().Changed)
             Assert.Empty(shown)

@@ -104,7 +104,8 @@ Public Class ServiceTests
         Return IO.File.ReadAllLines(Host.Log).Skip(before).Select(Function(l) l.Substring(l.IndexOf(vbTab) + 1)).ToArray()
     End Function
 
-    ''' <summary>S3: the cleaner's run empties an additional location chosen in the preferences.</summary>
+    ''' <summary>S3: the cleaner's run empties an additional location chosen in the preferences; a location
+    ''' the preferences leave unchecked (the shader cache, here in a folder of the test's own) keeps its files.</summary>
     <Fact> Public Sub S3_CleanerRunEmptiesAnAdditionalLocation()
         Host.Start()
         Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString())).FullName
@@ -116,6 +117,17 @@ Public Class ServiceTests
         Call New WorkerHost().RunCleaner(Nothing)
         Assert.Empty(Directory.GetFileSystemEntries(folder))
         Assert.EndsWith(vbTab & "Cleaner run: 30 B found", File.ReadAllLines(Host.Log).Last())
+
+        File.WriteAllText(Path.Combine(folder, "a.tmp"), "0123456789")
+        Dim shader = Directory.CreateDirectory(folder & "-shader").FullName
+        File.WriteAllText(Path.Combine(shader, "c.tmp"), "01234")
+        Dim cleaner As New DiskCleaner
+        cleaner.LoadLocations()
+        CType(GetType(DiskCleaner).GetField("Locations", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(cleaner), DataTable).Rows.Add("Intel", "Shader cache", shader)
+        cleaner.Scan()
+        cleaner.Clean()
+        Assert.Empty(Directory.GetFileSystemEntries(folder))
+        Assert.True(File.Exists(Path.Combine(shader, "c.tmp")))
     End Sub
 
     <Fact> Public Sub S3_FormatSizeUsesStepsOf1024()
@@ -129,15 +141,21 @@ Public Class ServiceTests
         server.Start()
         Try
             Dim served = Task.Run(Function()
-                                      Dim request = server.GetContext()
-                                      Dim text = request.Request.HttpMethod & " " & request.Request.Url.AbsolutePath & " " & New StreamReader(request.Request.InputStream).ReadToEnd()
-                                      request.Response.Close()
-                                      Return text
+                                      Dim texts As New List(Of String)
+                                      For i = 1 To 3
+                                          Dim request = server.GetContext()
+                                          texts.Add(request.Request.HttpMethod & " " & request.Request.Url.AbsolutePath & " " & New StreamReader(request.Request.InputStream).ReadToEnd())
+                                          request.Response.Close()
+                                      Next
+                                      Return texts
                                   End Function)
-            Service.Globals.SendReport("Crash", "Trace")
+            ' Three in a row: each report gives its connection back.
+            For Each subject In {"Crash", "Second", "Third"}
+                Service.Globals.SendReport(subject, "Trace")
+            Next
             Assert.True(served.Wait(5000))
-            Assert.StartsWith("POST /report version=", served.Result)
-            Assert.Contains("&report=Crash%0d%0aTrace&os=", served.Result)
+            Assert.StartsWith("POST /report version=", served.Result(0))
+            Assert.Contains("&report=Crash%0d%0aTrace&os=", served.Result(0))
         Finally
             server.Close()
         End Try

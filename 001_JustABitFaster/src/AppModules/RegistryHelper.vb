@@ -35,8 +35,8 @@ keyPath As String
                 key = Registry.Users.OpenSubKey(keyPath)
         End Select
         ' There is no Try block here, so exceptions from OpenSubKey reach the caller. The key is
-        ' opened read-only.
-        If key Is Nothing Then result = False Else result = True
+        ' opened read-only, and closed again.
+        If key Is Nothing Then result = False Else result = True : key.Close()
         Return result
     End Function
     Public Shared Function CreateKey(
@@ -66,6 +66,8 @@ subKeyName As String
         Catch ex As Exception
             result = False
             Return result
+        Finally
+            If parentKey IsNot Nothing Then parentKey.Close()
         End Try
         ' On success the caller gets the RegistryKey itself, not True. Callers must check the type
         ' of the result.
@@ -106,8 +108,8 @@ keyPath As String,
 valueName As String
 ) As Object
         Dim result As Object
+        Dim key As RegistryKey = Nothing
         Try
-            Dim key As RegistryKey = Nothing
             Select Case root
                 Case RootKey.LocalMachine
                     key = Registry.LocalMachine.OpenSubKey(keyPath, True)
@@ -126,6 +128,8 @@ valueName As String
         Catch ex As Exception
             result = False
             Return result
+        Finally
+            If key IsNot Nothing Then key.Close()
         End Try
         result = True
         Return result
@@ -138,8 +142,8 @@ valueKind As RegistryValueKind,
 value As Object
 ) As Object
         Dim result As Object
+        Dim key As RegistryKey = Nothing
         Try
-            Dim key As RegistryKey = Nothing
             Select Case root
                 Case RootKey.LocalMachine
                     key = Registry.LocalMachine.OpenSubKey(keyPath, True)
@@ -158,6 +162,8 @@ value As Object
         Catch ex As Exception
             result = False
             Return result
+        Finally
+            If key IsNot Nothing Then key.Close()
         End Try
         result = True
         Return result
@@ -168,8 +174,8 @@ keyPath As String,
 valueName As String
 ) As Object
         Dim result As Object
+        Dim key As RegistryKey = Nothing
         Try
-            Dim key As RegistryKey = Nothing
             Select Case root
                 Case RootKey.LocalMachine
                     key = Registry.LocalMachine.OpenSubKey(keyPath)
@@ -187,6 +193,8 @@ valueName As String
             result = key.GetValue(valueName)
         Catch ex As Exception
             result = False
+        Finally
+            If key IsNot Nothing Then key.Close()
         End Try
         Return result
     End Function
@@ -198,10 +206,10 @@ expected As Object
 ) As Object
         Dim result As Object
         Try
-            ' GetValue returns False rather than Nothing when the key cannot be opened. Only a
-            ' missing value under an existing key takes the Nothing branch.
+            ' GetValue returns False rather than Nothing when the key cannot be opened, and the
+            ' registry holds no Boolean values, so both mean there is nothing to compare.
             Dim current As Object = GetValue(root, keyPath, valueName)
-            If current Is Nothing Then
+            If current Is Nothing OrElse TypeOf current Is Boolean Then
                 result = False
                 Return result
             End If

@@ -17,7 +17,7 @@ Public Module Tweaks
     ''' With Value: writes it, of kind RegType_S or else DWord, and returns whether that worked.
     ''' Without Value but with RegType_S: returns whether the value already equals RegType_S.
     ''' With neither: returns the value read. A key that is Nothing or missing is reported and gives
-    ''' False (RegistryHelper.ValueEquals would take a missing key for a 0).
+    ''' False.
     ''' </summary>
     Public Function RegTweak(hive As RegType, key As String, name As String, Optional RegType_S As Object = Nothing, Optional Value As Object = Nothing) As Object
         Dim root = CType(hive, RegistryHelper.RootKey)

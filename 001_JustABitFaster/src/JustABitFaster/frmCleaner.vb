@@ -55,6 +55,7 @@ Public Class frmCleaner
         dgvSources.DataSource = BLs.datatable
         GetTotalSize()
         btnSwipe.Enabled = True
+        btnPreferences.Enabled = True
 
     End Sub
 
@@ -108,9 +109,10 @@ Public Class frmCleaner
 
         ' Confirmation:
         If MessageBox.Show(My.Resources.Swipe, My.Resources.Attention2, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-            ' Stays disabled through the clean and rescan, because calling RunWorkerAsync on a
+            ' Both stay disabled through the clean and rescan, because calling RunWorkerAsync on a
             ' busy worker throws.
             btnSwipe.Enabled = False
+            btnPreferences.Enabled = False
             Trasher.RunWorkerAsync()
         End If
     End Sub
@@ -137,8 +139,12 @@ Public Class frmCleaner
 #Region "Preferences"
 
     Private Sub btnPreferences_Click(sender As Object, e As EventArgs) Handles btnPreferences.Click
-        Dim frmsearch As New frmCleanerPreferences
-        frmsearch.ShowDialog(Me)
+        Using frmsearch As New frmCleanerPreferences
+            frmsearch.ShowDialog(Me)
+        End Using
+        ' As for a clean, both stay disabled through the rescan.
+        btnSwipe.Enabled = False
+        btnPreferences.Enabled = False
         dgvSources.DataSource = Nothing
         lblSize.Visible = False
         lblUnit.Visible = False

@@ -126,11 +126,11 @@ Public Class frmCleanerPreferences
     End Sub
 
     Private Sub txtNewSource_Click(sender As Object, e As EventArgs) Handles txtNewSource.Click
-        Dim fbd As New FolderBrowserDialog
-
-        If fbd.ShowDialog = DialogResult.OK Then
-            txtNewSource.Texts = fbd.SelectedPath
-        End If
+        Using fbd As New FolderBrowserDialog
+            If fbd.ShowDialog = DialogResult.OK Then
+                txtNewSource.Texts = fbd.SelectedPath
+            End If
+        End Using
     End Sub
 
     Private Sub btnSourceAdd_Click(sender As Object, e As EventArgs) Handles btnSourceAdd.Click

@@ -48,8 +48,8 @@ Public Class frmDashboard
         pc4.CounterName = a.m.듄뒉()
         pc4.InstanceName = Nothing
 
-        ' One UpdaterValues instance is reused for every report. Fields set in earlier passes stay
-        ' in place until they are overwritten.
+        ' Each pass fills a new UpdaterValues, so the UI thread never reads one that a later pass
+        ' is writing.
         Dim Values As New UpdaterValues
         Dim TotalMemVar As ULong = 0
         Dim UsedMemVar As ULong = 0
@@ -59,6 +59,7 @@ Public Class frmDashboard
             ' Any failure in a pass is swallowed. The loop tries again on the next cycle, and the
             ' labels keep their last values.
             Try
+                Values = New UpdaterValues
                 'CPU Performance
                 pc1.NextValue()
                 pc2.NextValue()
@@ -80,11 +81,11 @@ Public Class frmDashboard
                 ' For example, 4 GB used of 16 GB gives 25. Math.Round rounds halves to even, so
                 ' 37.5 shows as 38.
                 Values.UsedPercentage = Math.Round((UsedMemVar / TotalMemVar) * 100, 0)
-                Updater.ReportProgress(20, Values)
+                Updater.ReportProgress(30, Values)
 
                 Dim ProcessesCount As Integer = Process.GetProcesses.Count()
                 Values.ProcessesCount = ProcessesCount
-                Updater.ReportProgress(30, Values)
+                Updater.ReportProgress(20, Values)
             Catch ex As Exception
             End Try
 

@@ -42,7 +42,7 @@ Public Class frmInterface
         If AppModules.RegistryHelper.GetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.ThumbnailCacheValue()) = 1 Then btnThumbnailCache.Checked = True
         ' This reads inverted: 0 (transparency disabled) shows as checked, matching the on branch
         ' of the handler.
-        If AppModules.RegistryHelper.GetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.TransparencyKey(), Literals.Table.TransparencyValue()) = 0 Then btnTransparency.Checked = True
+        If AppModules.RegistryHelper.ValueEquals(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.TransparencyKey(), Literals.Table.TransparencyValue(), 0) Then btnTransparency.Checked = True
 
         ' Walks only the form's direct children. All six switches sit there, while Panel1 holds
         ' only a label and the button. A switch moved into a container would not be tracked.

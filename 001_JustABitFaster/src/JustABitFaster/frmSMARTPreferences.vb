@@ -119,12 +119,13 @@ Public Class frmSMARTPreferences
             builder.HtmlBody = String.Format(My.Resources.emailTest, txtSender.Text)
             message.Body = builder.ToMessageBody()
 
-            Dim client = New SmtpClient
-            ' A non-numeric port makes CInt throw, which reaches the general handler below.
-            client.Connect(txtServer.Text, CInt(txtPort.Text), SecureSocketOptions.Auto)
-            client.Authenticate(txtUsername.Text, txtPassword.Text)
-            client.Send(message)
-            client.Disconnect(True)
+            Using client = New SmtpClient
+                ' A non-numeric port makes CInt throw, which reaches the general handler below.
+                client.Connect(txtServer.Text, CInt(txtPort.Text), SecureSocketOptions.Auto)
+                client.Authenticate(txtUsername.Text, txtPassword.Text)
+                client.Send(message)
+                client.Disconnect(True)
+            End Using
 
             MsgBox(My.Resources.emailTestComplete, MsgBoxStyle.Information)
 

@@ -45,10 +45,17 @@ Public Class frmSSD
                 RegTweak(RegType.HKLM, m.뒾뒱(), m.뒾뒡(), Value:=0)
                 RegTweak(RegType.HKLM, m.뒾뒱(), m.뒾듏(), Value:=0)
                 SCHTask(m.뒾뒫)
-                Dim pathfiles() As String = Directory.GetFiles(m.뒾뒐, m.뒾듃, SearchOption.AllDirectories)
-                For Each F As String In pathfiles
-                    File.Delete(F)
-                Next
+                ' A missing prefetch folder or a file in use is left as it is.
+                Try
+                    Dim pathfiles() As String = Directory.GetFiles(m.뒾뒐, m.뒾듃, SearchOption.AllDirectories)
+                    For Each F As String In pathfiles
+                        Try
+                            File.Delete(F)
+                        Catch ex As Exception
+                        End Try
+                    Next
+                Catch ex As Exception
+                End Try
             Else
                 RegTweak(RegType.HKLM, m.뒾뒱(), m.뒾뒡(), Value:=3)
                 RegTweak(RegType.HKLM, m.뒾뒱(), m.뒾듏(), Value:=3)

@@ -101,8 +101,8 @@ Public Class frmSettings
 
     ''' <summary>
     ''' This runs on every close, including Escape and the Application.Exit after a licence change.
-    ''' Settings are saved first, so they persist even if a later step throws, because every
-    ''' exception below is swallowed.
+    ''' Settings are saved first, so they persist even if a later step throws; such an error is
+    ''' shown and ends the steps after it.
     ''' </summary>
     Private Sub frmSettings_Closing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles Me.Closing
         JustABitFaster.Settings.SaveSettings()
@@ -138,6 +138,7 @@ Public Class frmSettings
                 End If
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
@@ -199,21 +200,24 @@ Public Class frmSettings
     End Sub
 
     Private Sub linkCleanerPreferences_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles linkCleanerPreferences.LinkClicked
-        Dim form As New frmCleanerPreferences
-        form.ShowDialog(Me)
+        Using form As New frmCleanerPreferences
+            form.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub linkDiskTempPreferences_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles linkDiskTempPreferences.LinkClicked
-        Dim form As New frmSMARTPreferences
-        form.ShowDialog(Me)
+        Using form As New frmSMARTPreferences
+            form.ShowDialog(Me)
+        End Using
     End Sub
 
     ''' <summary>
     ''' Drive health and drive temperature share the same preferences dialog.
     ''' </summary>
     Private Sub linkDiskHealthPreferences_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles linkDiskHealthPreferences.LinkClicked
-        Dim form As New frmSMARTPreferences
-        form.ShowDialog(Me)
+        Using form As New frmSMARTPreferences
+            form.ShowDialog(Me)
+        End Using
     End Sub
 End Class
 End Namespace

@@ -140,7 +140,7 @@ Public Class InstancesWatcherForm
             Case "ShowInstancesWachterForm"
                 toast.TitleText = My.Resources.ResourceManager.GetString("ShowInstancesWachterForm", New Globalization.CultureInfo(Lang))
                 toast.AlertIcon = FontAwesome.Sharp.IconChar.Exclamation
-                toast.AlertIconColor = Color.FromArgb(192, 0, 0, 0)
+                toast.AlertIconColor = Color.FromArgb(192, 0, 0)
                 toast.DismissTimeoutSeconds = -1
                 toast.ShowRunButton = True
                 toast.Height = 304

@@ -166,16 +166,17 @@ Public Class SmartCheckJob : Implements IJob
                 ' The body is sent as HTML, so the resource texts may contain markup.
                 builder.HtmlBody = body
                 message.Body = builder.ToMessageBody()
-                Dim smtp As New SmtpClient
-                ' Only certificates with no policy errors are accepted. A rejected one surfaces as
-                ' SslHandshakeException, which is caught below.
-                smtp.ServerCertificateValidationCallback = Function(sender As Object, certificate As X509Certificate, chain As X509Chain, errors As SslPolicyErrors) errors = SslPolicyErrors.None
-                ' A non-numeric port makes CInt throw, and the general catch logs it. Auto lets
-                ' MailKit choose between an SSL connection and STARTTLS.
-                smtp.Connect(Core.Settings.Current.DriveHealth.EmailServer, CInt(Core.Settings.Current.DriveHealth.EmailPort), MailKit.Security.SecureSocketOptions.Auto)
-                smtp.Authenticate(Core.Settings.Current.DriveHealth.EmailUsername, Core.Settings.Current.DriveHealth.EmailPassword)
-                smtp.Send(message)
-                smtp.Disconnect(True)
+                Using smtp As New SmtpClient
+                    ' Only certificates with no policy errors are accepted. A rejected one surfaces as
+                    ' SslHandshakeException, which is caught below.
+                    smtp.ServerCertificateValidationCallback = Function(sender As Object, certificate As X509Certificate, chain As X509Chain, errors As SslPolicyErrors) errors = SslPolicyErrors.None
+                    ' A non-numeric port makes CInt throw, and the general catch logs it. Auto lets
+                    ' MailKit choose between an SSL connection and STARTTLS.
+                    smtp.Connect(Core.Settings.Current.DriveHealth.EmailServer, CInt(Core.Settings.Current.DriveHealth.EmailPort), MailKit.Security.SecureSocketOptions.Auto)
+                    smtp.Authenticate(Core.Settings.Current.DriveHealth.EmailUsername, Core.Settings.Current.DriveHealth.EmailPassword)
+                    smtp.Send(message)
+                    smtp.Disconnect(True)
+                End Using
                 Core.Log(Texts.EmailSent())
             Catch ex As MailKit.Security.AuthenticationException
                 Core.Log(Texts.EmailAuthFailed())

@@ -3,7 +3,7 @@ Namespace JustABitFaster.Service
 
 ''' <summary>
 ''' LoadLocations builds the candidate list, Scan measures it into Results, and Clean acts on the
-''' file and directory lists gathered by the last Scan.
+''' file and directory lists of the checked locations gathered by the last Scan.
 ''' </summary>
 Public Class DiskCleaner
     ' matching win32 api constants for SHQueryRecycleBin and SHEmptyRecycleBin functios
@@ -11,10 +11,11 @@ Public Class DiskCleaner
     Private Const SHERB_NOPROGRESSUI As Integer = 2
     Private Const SHERB_NOSOUND As Integer = 4
     Private Structure LARGE_INTEGER_PARTS
-        Public LowPart As IntPtr
-        Public HighPart As IntPtr
+        Public LowPart As UInteger
+        Public HighPart As UInteger
     End Structure
-    ' matching win32 api structure for SHQueryRecycleBin function 
+    ' matching win32 api structure for SHQueryRecycleBin function: cbSize as IntPtr is the DWORD
+    ' with the padding that 64-bit Windows puts before the sizes (20 bytes in 32-bit, 24 in 64-bit)
     Private Structure SHQUERYRBINFO
         Public cbSize As IntPtr
         Public i64Size As LARGE_INTEGER_PARTS
@@ -35,7 +36,7 @@ Public Class DiskCleaner
     Private FilesToDelete As List(Of String) = New List(Of String)
     Private DirsToDelete As List(Of String) = New List(Of String)
     ' matching API call to query recycle bin properties 
-    Private Declare Auto Function QueryRecycleBin Lib "shell32.dll" Alias "SHQueryRecycleBinA" (ByVal p0 As String, ByRef p1 As SHQUERYRBINFO) As Int64
+    Private Declare Ansi Function QueryRecycleBin Lib "shell32.dll" Alias "SHQueryRecycleBinA" (ByVal p0 As String, ByRef p1 As SHQUERYRBINFO) As Int64
     ' matching API call to empty recycle bin 
     Private Declare Function EmptyRecycleBin Lib "shell32.dll" Alias "SHEmptyRecycleBinA" (ByVal p0 As Integer, ByVal p1 As String, ByVal p2 As Integer) As Integer
     ' matching API function for refresh recycle bin state from empty to full 
@@ -142,6 +143,7 @@ Public Class DiskCleaner
         Me.DirsToDelete.Clear()
         For Each l_row As DataRow In Me.Locations.Rows
             Dim l_count As Int64 = 0
+            Dim l_files As Integer = Me.FilesToDelete.Count, l_dirs As Integer = Me.DirsToDelete.Count
             ' The recycle bin row is recognised by its Location value, not by a real path.
             If l_row(My.Resources.Location) = My.Resources.RecycleBIn Then
                 Try
@@ -149,7 +151,7 @@ Public Class DiskCleaner
                     ' The shell call requires cbSize to hold the structure size before it runs.
                     sh.cbSize = CType(Runtime.InteropServices.Marshal.SizeOf(sh), IntPtr)
                     QueryRecycleBin(My.Resources.drive, sh)
-                    l_count = CType(sh.i64Size.LowPart, Int64)
+                    l_count = (CLng(sh.i64Size.HighPart) << 32) Or sh.i64Size.LowPart
                 Catch ex As Exception
                 End Try
             ElseIf IO.Directory.Exists(l_row(My.Resources.Location)) Then
@@ -167,6 +169,9 @@ Public Class DiskCleaner
                     nr(My.Resources.Checked) = True
                 Else
                     nr(My.Resources.Checked) = False
+                    ' An unchecked location's files and folders are kept out of what Clean deletes.
+                    Me.FilesToDelete.RemoveRange(l_files, Me.FilesToDelete.Count - l_files)
+                    Me.DirsToDelete.RemoveRange(l_dirs, Me.DirsToDelete.Count - l_dirs)
                 End If
                 ' Finished holds the readable size and freedSpace the raw byte count.
                 nr(My.Resources.Finished) = Me.FormatSize(l_count)
