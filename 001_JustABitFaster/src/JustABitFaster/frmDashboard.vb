@@ -50,7 +50,7 @@ Public Class frmDashboard
 
         ' Each pass fills a new UpdaterValues, so the UI thread never reads one that a later pass
         ' is writing.
-        Dim Values As New UpdaterValues
+        Dim Values As UpdaterValues
         Dim TotalMemVar As ULong = 0
         Dim UsedMemVar As ULong = 0
 
