@@ -20,7 +20,6 @@ Public Class RegistryHelper
 root As RootKey,
 keyPath As String
 ) As Object
-        Dim result As Object
         Dim key As Object = Nothing
         Select Case root
             Case RootKey.LocalMachine
@@ -36,15 +35,15 @@ keyPath As String
         End Select
         ' There is no Try block here, so exceptions from OpenSubKey reach the caller. The key is
         ' opened read-only, and closed again.
-        If key Is Nothing Then result = False Else result = True : key.Close()
-        Return result
+        If key Is Nothing Then Return False
+        key.Close()
+        Return True
     End Function
     Public Shared Function CreateKey(
 root As RootKey,
 keyPath As String,
 subKeyName As String
 ) As Object
-        Dim result As Object
         Dim parentKey As RegistryKey = Nothing
         Dim newKey As Object = Nothing
         Try
@@ -64,22 +63,18 @@ subKeyName As String
             ' method returns False. An existing subkey is opened rather than recreated.
             newKey = parentKey.CreateSubKey(subKeyName)
         Catch ex As Exception
-            result = False
-            Return result
+            Return False
         Finally
             If parentKey IsNot Nothing Then parentKey.Close()
         End Try
         ' On success the caller gets the RegistryKey itself, not True. Callers must check the type
         ' of the result.
-        result = newKey
-        Return result
+        Return newKey
     End Function
     Public Shared Function DeleteKey(
 root As RootKey,
 keyPath As String
 ) As Object
-        Dim result As Object
-
         Try
             Select Case root
                 Case RootKey.LocalMachine
@@ -96,18 +91,15 @@ keyPath As String
                     Registry.Users.DeleteSubKeyTree(keyPath)
             End Select
         Catch ex As Exception
-            result = False
-            Return result
+            Return False
         End Try
-        result = True
-        Return result
+        Return True
     End Function
     Public Shared Function DeleteValue(
 root As RootKey,
 keyPath As String,
 valueName As String
 ) As Object
-        Dim result As Object
         Dim key As RegistryKey = Nothing
         Try
             Select Case root
@@ -126,13 +118,11 @@ valueName As String
             ' False.
             key.DeleteValue(valueName)
         Catch ex As Exception
-            result = False
-            Return result
+            Return False
         Finally
             If key IsNot Nothing Then key.Close()
         End Try
-        result = True
-        Return result
+        Return True
     End Function
     Public Shared Function SetValue(
 root As RootKey,
@@ -141,7 +131,6 @@ valueName As String,
 valueKind As RegistryValueKind,
 value As Object
 ) As Object
-        Dim result As Object
         Dim key As RegistryKey = Nothing
         Try
             Select Case root
@@ -160,13 +149,11 @@ value As Object
             ' throws and the method returns False.
             key.SetValue(valueName, value, valueKind)
         Catch ex As Exception
-            result = False
-            Return result
+            Return False
         Finally
             If key IsNot Nothing Then key.Close()
         End Try
-        result = True
-        Return result
+        Return True
     End Function
     Public Shared Function GetValue(
 root As RootKey,
@@ -204,27 +191,22 @@ keyPath As String,
 valueName As String,
 expected As Object
 ) As Object
-        Dim result As Object
         Try
             ' GetValue returns False rather than Nothing when the key cannot be opened, and the
             ' registry holds no Boolean values, so both mean there is nothing to compare.
             Dim current As Object = GetValue(root, keyPath, valueName)
             If current Is Nothing OrElse TypeOf current Is Boolean Then
-                result = False
-                Return result
+                Return False
             End If
             ' Both operands are Object, so VB compares them late-bound and may coerce types. A
             ' stored String and an Integer can therefore compare equal.
             If current = expected Then
-                result = True
-                Return result
+                Return True
             End If
         Catch ex As Exception
-            result = False
-            Return result
+            Return False
         End Try
-        result = False
-        Return result
+        Return False
     End Function
 
 End Class
