@@ -63,13 +63,11 @@ Public Class frmCleanerPreferences
     ''' The grid's BorderStyle is None, so a light border is drawn here.
     ''' </summary>
     Private Sub dgvSources_Paint(sender As Object, e As PaintEventArgs) Handles dgvSources.Paint
-        Dim MyG = e.Graphics
-        ControlPaint.DrawBorder(MyG, dgvSources.ClientRectangle, Color.FromArgb(230, 230, 230), ButtonBorderStyle.Solid)
+        ControlPaint.DrawBorder(e.Graphics, dgvSources.ClientRectangle, Color.FromArgb(230, 230, 230), ButtonBorderStyle.Solid)
     End Sub
 
     Private Sub dgvAdditionalSources_Paint(sender As Object, e As PaintEventArgs) Handles dgvAdditionalSources.Paint
-        Dim MyG = e.Graphics
-        ControlPaint.DrawBorder(MyG, dgvAdditionalSources.ClientRectangle, Color.FromArgb(230, 230, 230), ButtonBorderStyle.Solid)
+        ControlPaint.DrawBorder(e.Graphics, dgvAdditionalSources.ClientRectangle, Color.FromArgb(230, 230, 230), ButtonBorderStyle.Solid)
     End Sub
 
     ''' <summary>

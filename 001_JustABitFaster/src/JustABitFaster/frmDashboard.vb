@@ -74,17 +74,16 @@ Public Class frmDashboard
                 Updater.ReportProgress(10, Values)
 
                 Dim CompInfo As New Microsoft.VisualBasic.Devices.ComputerInfo
-                TotalMemVar = UInt64.Parse(CompInfo.TotalPhysicalMemory.ToString())
+                TotalMemVar = CompInfo.TotalPhysicalMemory
                 ' Used memory is total physical memory minus available physical memory, in bytes.
-                UsedMemVar = UInt64.Parse(CompInfo.TotalPhysicalMemory.ToString()) - UInt64.Parse(CompInfo.AvailablePhysicalMemory.ToString())
+                UsedMemVar = CompInfo.TotalPhysicalMemory - CompInfo.AvailablePhysicalMemory
                 Values.TotalMemory = JustABitFaster.Service.DiskCleaner.FormatSize(UsedMemVar) & a.m.듄뒯() & JustABitFaster.Service.DiskCleaner.FormatSize(TotalMemVar)
                 ' For example, 4 GB used of 16 GB gives 25. Math.Round rounds halves to even, so
                 ' 37.5 shows as 38.
                 Values.UsedPercentage = Math.Round((UsedMemVar / TotalMemVar) * 100, 0)
                 Updater.ReportProgress(30, Values)
 
-                Dim ProcessesCount As Integer = Process.GetProcesses.Count()
-                Values.ProcessesCount = ProcessesCount
+                Values.ProcessesCount = Process.GetProcesses.Count()
                 Updater.ReportProgress(20, Values)
             Catch ex As Exception
             End Try
@@ -244,10 +243,10 @@ Public Class frmDashboard
         DataLoader.ReportProgress(a.m.듄뒢(), Values)
 
         Try
-            Dim PSA As New JustABitFaster.Service.DiskCleaner
-            PSA.LoadLocations()
-            PSA.Scan()
-            Values.SweepAmount = JustABitFaster.Service.DiskCleaner.FormatSize(PSA.TotalSize)
+            Dim cleaner As New JustABitFaster.Service.DiskCleaner
+            cleaner.LoadLocations()
+            cleaner.Scan()
+            Values.SweepAmount = JustABitFaster.Service.DiskCleaner.FormatSize(cleaner.TotalSize)
         Catch ex As Exception
         End Try
         DataLoader.ReportProgress(a.m.듄뒖(), Values)
@@ -275,7 +274,7 @@ Public Class frmDashboard
         If (e.ProgressPercentage = 100) Then
             For Each drive As KeyValuePair(Of String, SmartMonitor.SmartDrive) In CType(e.UserState, SmartMonitor.SmartReport).Drives
                 ' Adding a row raises RowsAdded, which colours the state and temperature cells.
-                ' IIf evaluates both resources, and a true SmartStatus shows the warning marker.
+                ' IIf evaluates both resources, and a failing drive shows the warning marker.
                 dgvDrives.Rows.Add(
                 drive.Value.Model & a.m.뒾듋() & drive.Value.Serial,
                 IIf(drive.Value.Failing, My.Resources.warning, My.Resources.check),
