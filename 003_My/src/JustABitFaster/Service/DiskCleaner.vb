@@ -6,7 +6,7 @@ Namespace JustABitFaster.Service
 ''' file and directory lists of the checked locations gathered by the last Scan.
 ''' </summary>
 Public Class DiskCleaner
-    ' matching win32 api constants for SHQueryRecycleBin and SHEmptyRecycleBin functios
+    ' matching win32 api constants for SHQueryRecycleBin and SHEmptyRecycleBin functions
     Private Const SHERB_NOCONFIRMATION As Integer = 1
     Private Const SHERB_NOPROGRESSUI As Integer = 2
     Private Const SHERB_NOSOUND As Integer = 4
@@ -80,12 +80,12 @@ Public Class DiskCleaner
         Me.KnownPaths.Add(My.Resources.PathIntelCache)
         Me.KnownPaths.Add(My.Resources.SearchAndDelete)
         ' Matched against the last path segment with exact, case-sensitive comparison.
-        Dim l_exludeDirectories() As String = {My.Resources.ExcludePackage, My.Resources.packages, My.Resources.nuget, My.Resources.ExcludeOther}
+        Dim l_excludeDirectories() As String = {My.Resources.ExcludePackage, My.Resources.packages, My.Resources.nuget, My.Resources.ExcludeOther}
         If IO.Directory.Exists(My.Resources.PathUserProfileAppData) Then
         For Each l_fi As String In IO.Directory.EnumerateDirectories(My.Resources.PathUserProfileAppData, My.Resources.SearchAll, IO.SearchOption.TopDirectoryOnly)
             Dim l_parts As String() = l_fi.Split("\")
             Dim l_dirname As String = l_parts(l_parts.Count - 1)
-            If Not l_exludeDirectories.Contains(l_dirname) Then
+            If Not l_excludeDirectories.Contains(l_dirname) Then
 
 
                 ' KnownPaths holds only the three fixed paths, and discovered rows are never added
@@ -256,9 +256,8 @@ Public Class DiskCleaner
             If l_dr(My.Resources.Checked) = True Then
                 Try
                     If l_dr(My.Resources.Location) = My.Resources.RecycleBIn Then
-                        ' 7 is SHERB_NOCONFIRMATION, SHERB_NOPROGRESSUI and SHERB_NOSOUND together
-                        ' (1+2+4), so there is no dialog, progress or sound.
-                        EmptyRecycleBin(0, My.Resources.drive, 7)
+                        ' No dialog, progress or sound.
+                        EmptyRecycleBin(0, My.Resources.drive, SHERB_NOCONFIRMATION Or SHERB_NOPROGRESSUI Or SHERB_NOSOUND)
                         UpdateRecycleBinIcon()
                         Continue For
                     End If
