@@ -30,7 +30,7 @@ Public Class frmHosts
 			Dim frmHE = New frmHostsEdit
 			frmHE.isNew = False
 			' The grid row index is passed to Edit, so grid rows must line up with
-			' hostFile.colRecords.
+			' hostFile.목록.
 			frmHE.indx = dgvHosts.SelectedRows(0).Index
 			frmHE.txtIP.Texts = row.Cells(1).Value
 			frmHE.txtHost.Texts = row.Cells(2).Value

@@ -16,7 +16,7 @@ Public Class frmInterface
     ''' CheckedChanged, and this flag makes the handlers skip their writes so the startup read does
     ''' not rewrite the registry or config.
     ''' </summary>
-    Dim colorinprogress As Boolean = True
+    Dim loading As Boolean = True
     Public Sub New()
 
         ' This call is required by the designer.
@@ -54,11 +54,11 @@ Public Class frmInterface
             End If
         Next
         ' From here on, switch changes write to the registry and config.
-        colorinprogress = False
+        loading = False
     End Sub
 
     Private Sub btnTaskbarAnimation_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTaskbarAnimation.CheckedChanged
-        If colorinprogress = False Then
+        If loading = False Then
             If btnTaskbarAnimation.Checked Then
                 AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.TaskbarAnimationValue(), RegistryValueKind.DWord, 0)
             Else
@@ -71,7 +71,7 @@ Public Class frmInterface
     End Sub
 
     Private Sub btnTaskbarPreview_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTaskbarPreview.CheckedChanged
-        If colorinprogress = False Then
+        If loading = False Then
             If btnTaskbarPreview.Checked Then
                 ' Load checks only the preview value, so the delay value does not affect the
                 ' switch state shown.
@@ -86,7 +86,7 @@ Public Class frmInterface
     End Sub
 
     Private Sub btnWindowAnimation_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWindowAnimation.CheckedChanged
-        If colorinprogress = False Then
+        If loading = False Then
             If btnWindowAnimation.Checked Then
                 AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.WindowAnimationKey(), Literals.Table.WindowAnimationValue(), RegistryValueKind.DWord, 0)
             Else
@@ -97,7 +97,7 @@ Public Class frmInterface
     End Sub
 
     Private Sub btnVisualEffects_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVisualEffects.CheckedChanged
-        If colorinprogress = False Then
+        If loading = False Then
             If btnVisualEffects.Checked Then
                 AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.VisualEffectsKey(), Literals.Table.VisualEffectsValue(), RegistryValueKind.DWord, 3)
                 AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.ExplorerSettingsKey(), Literals.Table.VisualEffectsOnFlag(), RegistryValueKind.DWord, 1)
@@ -114,7 +114,7 @@ Public Class frmInterface
     End Sub
 
     Private Sub btnThumbnailCache_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnThumbnailCache.CheckedChanged
-        If colorinprogress = False Then
+        If loading = False Then
             If btnThumbnailCache.Checked Then
                 ' The same pair of values goes to both the Explorer settings key and the policy
                 ' key: 1 for on, 0 for off.
@@ -133,7 +133,7 @@ Public Class frmInterface
     End Sub
 
     Private Sub btnTransparency_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTransparency.CheckedChanged
-        If colorinprogress = False Then
+        If loading = False Then
             If btnTransparency.Checked Then
                 AppModules.RegistryHelper.SetValue(AppModules.RegistryHelper.RootKey.CurrentUser, Literals.Table.TransparencyKey(), Literals.Table.TransparencyValue(), RegistryValueKind.DWord, 0)
             Else

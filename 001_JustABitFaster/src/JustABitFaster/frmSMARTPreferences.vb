@@ -24,7 +24,7 @@ Public Class frmSMARTPreferences
         Settings.Current.DriveHealth.EmailRecipient = txtRecipient.Text
         Settings.Current.DriveHealth.EmailSender = txtSender.Text
 
-        ' All fields are assigned before SavePreferences, so the whole set is persisted together.
+        ' All fields are assigned before SaveSettings, so the whole set is persisted together.
         Settings.SaveSettings()
     End Sub
 
@@ -145,7 +145,7 @@ Public Class frmSMARTPreferences
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub DarkLabel2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Label1.Click
+    Private Sub Label1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Label1.Click
 
     End Sub
 End Class

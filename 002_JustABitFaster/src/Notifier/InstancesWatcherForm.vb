@@ -41,7 +41,7 @@ Public Class InstancesWatcherForm
         Globalization.CultureInfo.DefaultThreadCurrentUICulture = New CultureInfo(Lang)
     End Sub
 
-    Private Sub JinxBotNotifier_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub InstancesWatcherForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim createdNew As Boolean = False
         ' Named after the product, so a second copy finds the mutex already owned and ends itself.
         ' The field keeps the mutex alive for the whole run.
@@ -115,7 +115,7 @@ Public Class InstancesWatcherForm
     End Sub
 
 
-    Private Sub ExitButton(sender As Object, e As CancelEventArgs) Handles MyBase.Closing
+    Private Sub InstancesWatcherForm_Closing(sender As Object, e As CancelEventArgs) Handles MyBase.Closing
         ' Closing goes on even if stopping or disposing the watcher fails.
         On Error Resume Next
 

@@ -48,7 +48,7 @@ Public Class Toast
     Public Sub New()
         InitializeComponent()
     End Sub
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Toast_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Lets the form's KeyDown see keystrokes before the focused child control does.
         Me.KeyPreview = True
 
@@ -95,7 +95,7 @@ Public Class Toast
     ''' <summary>
     ''' Prevents the alt+f4 hotkey from closing the form
     ''' </summary>
-    Private Sub Form_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub Toast_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         e.Handled = e.Handled OrElse (e.Alt AndAlso e.KeyCode = Keys.F4)
     End Sub
 
