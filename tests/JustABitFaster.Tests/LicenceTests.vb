@@ -7,7 +7,7 @@ Namespace Tests001
 ''' </summary>
 Public Class LicenceTests
     <Fact>
-    Public Sub M11_LicenceFileRoundTripsEncryptedInTheDataFolder()
+    Public Sub LicenceFileRoundTripsEncryptedInTheDataFolder()
         Gui.Run(Sub(shown)
             Dim saved As New Activation With {.LicenseKey = "JABF-TEST-KEY", .OwnerName = "Tester"}
             saved.SaveLicense()
@@ -23,7 +23,7 @@ Public Class LicenceTests
 
     ''' <summary>Of six stored machine identifiers three must match (the file is then rewritten).</summary>
     <Fact>
-    Public Sub M11_LicenceFromOtherHardwareIsBlocked()
+    Public Sub LicenceFromOtherHardwareIsBlocked()
         Gui.Run(Sub(shown)
             Dim moved As New Activation With {.LicenseKey = "JABF-TEST-KEY", .MachineName = "elsewhere", .ProductId = "elsewhere", .SystemId = "elsewhere"}
             moved.SaveLicense()
@@ -44,7 +44,7 @@ Public Class LicenceTests
 
     ''' <summary>The settings page shows the server's refusal, or that it cannot be reached.</summary>
     <Fact>
-    Public Sub M11_RefusedActivationShowsTheServersMessage()
+    Public Sub RefusedActivationShowsTheServersMessage()
         Using server As New LoopbackServer(Function(path) path & ":ERROR:This licence key is not valid.")
             Gui.Run(Sub(shown)
                 Settings.Current.LicenseServer = server.Address

@@ -168,7 +168,7 @@ End Class
 
 Public Class MainWindowTests
     <Fact>
-    Public Sub M0_MainWindowShowsEachPageInsideItself()
+    Public Sub MainWindowShowsEachPageInsideItself()
         Gui.Run(Sub(shown)
             Dim main = Gui.MainWindow()
             main.Show()
@@ -188,7 +188,7 @@ Public Class MainWindowTests
 
     ''' <summary>The service and the notifier read them with Settings.Load.</summary>
     <Fact>
-    Public Sub M0_ChangesAndClosingWriteTheSettingsTheOtherProgramsRead()
+    Public Sub ChangesAndClosingWriteTheSettingsTheOtherProgramsRead()
         Gui.Run(Sub(shown)
             Dim main = Gui.MainWindow()
             main.Show()
@@ -203,7 +203,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub M0_GlobalModuleActsOnTheMainWindow()
+    Public Sub GlobalModuleActsOnTheMainWindow()
         Gui.Run(Sub(shown)
             Dim main = Gui.MainWindow()
             main.Show()
@@ -224,11 +224,11 @@ Public Class MainWindowTests
     End Sub
 
     ''' <summary>
-    ''' M5, M10: the hosts page cannot open here (hidden path). Clicked as a user does, the hosts file's
+    ''' The hosts page cannot open here (hidden path). Clicked as a user does, the hosts file's
     ''' own error is reported, with its stack, and the window goes on.
     ''' </summary>
     <Fact>
-    Public Sub M5_M10_HostsPageErrorIsReportedAndTheWindowGoesOn()
+    Public Sub HostsPageErrorIsReportedAndTheWindowGoesOn()
         Using server As New LoopbackServer(Function(path) "OK", "http://localhost:5080/") ' 003's ApiUrl
             Gui.Run(Sub(shown)
                 Dim main = Gui.MainWindow()

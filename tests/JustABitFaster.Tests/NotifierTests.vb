@@ -3,8 +3,8 @@ Imports Notifier
 Imports Xunit
 
 Namespace JustABitFaster.Tests
-''' <summary>The notifier (002): the tray form listening to the service's pipe (N1), its toasts (N2) and its
-''' menu (N3).</summary>
+''' <summary>The notifier (002): the tray form listening to the service's pipe, its toasts and its
+''' menu.</summary>
 Public Class NotifierTests
     Implements IDisposable
     Private Const Alert As String = "{""Command"":""ShowInstancesWachterForm"",""Message"":""DriveTemperatureAlert"",""Parameters"":[""Disk X"",""71""]}"
@@ -14,16 +14,16 @@ Public Class NotifierTests
     ''' <summary>The service's writer to a client gone before the tray's watcher came.</summary>
     Private Stale As Object
 
-    ''' <summary>N1, N2: a message from the service becomes a toast titled by its command, with the resource text
+    ''' <summary>A message from the service becomes a toast titled by its command, with the resource text
     ''' it names filled in; lines that are not a message show none.</summary>
-    <Fact> Public Sub N1_N2_ServiceMessageShowsAToast()
+    <Fact> Public Sub ServiceMessageShowsAToast()
         StartTray()
         Send("not json", "JinxBot is running.", Alert)
         Assert.Equal(Shown, NextToast())
     End Sub
 
-    ''' <summary>N1: when the service's end of the pipe goes, the watchdog starts a new watcher that hears it.</summary>
-    <Fact> Public Sub N1_WatcherComesBackAfterTheServiceGoes()
+    ''' <summary>When the service's end of the pipe goes, the watchdog starts a new watcher that hears it.</summary>
+    <Fact> Public Sub WatcherComesBackAfterTheServiceGoes()
         StartTray()
         Send()
         Stale = Member(SmartMonitor.Core.Pipe, "_writer")
@@ -32,8 +32,8 @@ Public Class NotifierTests
         Assert.Equal(Shown, NextToast())
     End Sub
 
-    ''' <summary>N3: the tray menu's first item shows the last message again.</summary>
-    <Fact> Public Sub N3_TrayMenuShowsTheLastMessageAgain()
+    ''' <summary>The tray menu's first item shows the last message again.</summary>
+    <Fact> Public Sub TrayMenuShowsTheLastMessageAgain()
         StartTray()
         Send(Alert)
         Assert.Equal(Shown, NextToast())
@@ -41,9 +41,9 @@ Public Class NotifierTests
         Assert.Equal(Shown, NextToast())
     End Sub
 
-    ''' <summary>N2: a toast given a timeout closes itself after it. Mono's WindowsFormsSynchronizationContext
+    ''' <summary>A toast given a timeout closes itself after it. Mono's WindowsFormsSynchronizationContext
     ''' posts to the thread that made it first (the notifier's main thread), so the toast's thread is made that one.</summary>
-    <Fact> Public Sub N2_ToastClosesItselfAfterItsTimeout()
+    <Fact> Public Sub ToastClosesItselfAfterItsTimeout()
         Dim post = GetType(WindowsFormsSynchronizationContext).GetField("invoke_control", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
         Dim kept = post.GetValue(Nothing)
         Dim clock = Stopwatch.StartNew()

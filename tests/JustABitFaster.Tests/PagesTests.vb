@@ -18,7 +18,7 @@ Public Class PagesTests
     End Function
 
     <Fact>
-    Public Sub M1_DashboardListsTheDrivesOfTheSmartReport()
+    Public Sub DashboardListsTheDrivesOfTheSmartReport()
         Dim report = IO.Path.Combine(NewFolder(), "smart.txt")
         IO.File.WriteAllText(report, String.Join(vbLf,
             "[PhysicalDrive0]", "Model=WDC WD20EZRZ", "Serial=WD-1234", "Temperature=58", "Failing=0", "Attribute=5,000000000000",
@@ -47,7 +47,7 @@ Public Class PagesTests
     End Sub
 
     <Fact>
-    Public Sub M2_CleanerMeasuresTheChosenSourcesAndCleansTheTickedOnes()
+    Public Sub CleanerMeasuresTheChosenSourcesAndCleansTheTickedOnes()
         Dim kept = NewFolder(1024), cleaned = NewFolder(3072)
         Gui.Run(Sub(shown)
             Settings.Current.Cleaner.AdditionalLocations.AddRange({kept, cleaned})
@@ -80,7 +80,7 @@ Public Class PagesTests
     End Sub
 
     <Fact>
-    Public Sub M3_CleanerPreferencesAreKeptAcrossClosingAndReopening()
+    Public Sub CleanerPreferencesAreKeptAcrossClosingAndReopening()
         Dim extra = NewFolder()
         Gui.Run(Sub(shown)
             Dim prefs As New frmCleanerPreferences
@@ -120,7 +120,7 @@ Public Class PagesTests
 
     ''' <summary>A Run value, a startup shortcut, a stand-in task; the dashboard counts what General lists.</summary>
     <Fact>
-    Public Sub M4_AutostartDisablesEnablesAndRemovesEntriesOfEachKind()
+    Public Sub AutostartDisablesEnablesAndRemovesEntriesOfEachKind()
         Const RunKey = "Software\Microsoft\Windows\CurrentVersion\Run"
         Const Cmd = "/usr/bin/true --run"
         Registry.CurrentUser.CreateSubKey(RunKey).SetValue("JabfRun", Cmd)
@@ -176,7 +176,7 @@ Public Class PagesTests
     End Sub
 
     <Fact>
-    Public Sub M6_InterfaceSwitchesWriteTheRegistryAndAreReadBack()
+    Public Sub InterfaceSwitchesWriteTheRegistryAndAreReadBack()
         Dim keys = {T.ExplorerSettingsKey(), T.TaskbarPreviewKey(), T.ThumbnailCachePolicyKey(), T.TransparencyKey(),
                     T.VisualEffectsKey(), T.VisualEffectsMaskKey(), T.WindowAnimationKey()}
         Dim value = Function(key As String, name As String) Registry.CurrentUser.OpenSubKey(key).GetValue(name)
@@ -230,7 +230,7 @@ Public Class PagesTests
     ''' <summary>Keys are hidden: handlers still record the SSD section, saved via frmMain.switch_Click;
     ''' Prefetch too, though the folder it empties (hidden) is missing.</summary>
     <Fact>
-    Public Sub M7_SsdSwitchesRecordTheSsdSection()
+    Public Sub SsdSwitchesRecordTheSsdSection()
         Gui.Run(Sub(shown)
             Dim page As New frmSSD
             page.Show()
@@ -247,7 +247,7 @@ Public Class PagesTests
 
     ''' <summary>Behind the gate: stored and clicked monitoring falls back with the premium message.</summary>
     <Fact>
-    Public Sub M8_SettingsPageKeepsMonitoringOffWithoutLicence()
+    Public Sub SettingsPageKeepsMonitoringOffWithoutLicence()
         Gui.Run(Sub(shown)
             Settings.Current.Monitoring.Cleaner = True
             Dim page As New frmSettings

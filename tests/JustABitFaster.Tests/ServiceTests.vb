@@ -3,12 +3,12 @@ Imports JustABitFaster.Service
 Imports Xunit
 
 Namespace JustABitFaster.Tests
-''' <summary>The service (003): its start, log and pipe (S1), SMART check (S2), cleaner (S3) and error report (S4).</summary>
+''' <summary>The service (003): its start, log and pipe, SMART check, cleaner and error report.</summary>
 Public Class ServiceTests
     Private Const Command As String = "ShowInstancesWachterForm"
 
-    ''' <summary>S1: the start is logged, Quartz runs the SMART check, the cleaner is timed and the pipe serves.</summary>
-    <Fact> Public Sub S1_StartLogsSchedulesAndServesThePipe()
+    ''' <summary>The start is logged, Quartz runs the SMART check, the cleaner is timed and the pipe serves.</summary>
+    <Fact> Public Sub StartLogsSchedulesAndServesThePipe()
         Host.Start()
         Dim log = File.ReadAllText(Host.Log)
         Assert.Contains("Service started, version", log)
@@ -19,7 +19,7 @@ Public Class ServiceTests
         End Using
     End Sub
 
-    <Fact> Public Sub S1_TrimLogKeepsTheNewest500Lines()
+    <Fact> Public Sub TrimLogKeepsTheNewest500Lines()
         Host.Start()
         Dim kept = File.ReadAllText(Host.Log)
         Try
@@ -32,9 +32,9 @@ Public Class ServiceTests
         End Try
     End Sub
 
-    ''' <summary>S2: one alert per firing rule, logged, sent to the notifier and e-mailed; none for the drive
+    ''' <summary>One alert per firing rule, logged, sent to the notifier and e-mailed; none for the drive
     ''' exactly at its limit.</summary>
-    <Fact> Public Sub S2_SmartCheckAlertsLogsSendsAndMails()
+    <Fact> Public Sub SmartCheckAlertsLogsSendsAndMails()
         Host.Start()
         Using smtp As New LocalSmtp(), pipe As New ServicePipe()
             Settings.Current = New Settings
@@ -55,9 +55,9 @@ Public Class ServiceTests
         End Using
     End Sub
 
-    ''' <summary>S2's health rules: NVMe attributes 1 (not zero), 3 (below 60, or unreadable) and 5 (above 80);
+    ''' <summary>The SMART check's health rules: NVMe attributes 1 (not zero), 3 (below 60, or unreadable) and 5 (above 80);
     ''' other drives' 5, 187 and 196 (not zero); the drive's failing flag. Temperatures are not checked when off.</summary>
-    <Fact> Public Sub S2_HealthRulesByDriveKind()
+    <Fact> Public Sub HealthRulesByDriveKind()
         Host.Start()
         Settings.Current = New Settings
         Settings.Current.Monitoring.DriveHealth = True
@@ -75,9 +75,9 @@ Public Class ServiceTests
                      log.Where(Function(l) l <> "SMART check started.").Select(Function(l) l.Substring(16, l.IndexOf(" (serial") - 16)))
     End Sub
 
-    ''' <summary>S2's error paths: an unreadable report, a refused mail login and mail settings left empty are
+    ''' <summary>The SMART check's error paths: an unreadable report, a refused mail login and mail settings left empty are
     ''' logged, and the check goes on.</summary>
-    <Fact> Public Sub S2_ErrorsAreLoggedAndTheCheckGoesOn()
+    <Fact> Public Sub ErrorsAreLoggedAndTheCheckGoesOn()
         Host.Start()
         Using smtp As New LocalSmtp()
             Settings.Current = New Settings
@@ -104,9 +104,9 @@ Public Class ServiceTests
         Return IO.File.ReadAllLines(Host.Log).Skip(before).Select(Function(l) l.Substring(l.IndexOf(vbTab) + 1)).ToArray()
     End Function
 
-    ''' <summary>S3: the cleaner's run empties an additional location chosen in the preferences; a location
+    ''' <summary>The cleaner's run empties an additional location chosen in the preferences; a location
     ''' the preferences leave unchecked (the shader cache, here in a folder of the test's own) keeps its files.</summary>
-    <Fact> Public Sub S3_CleanerRunEmptiesAnAdditionalLocation()
+    <Fact> Public Sub CleanerRunEmptiesAnAdditionalLocation()
         Host.Start()
         Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString())).FullName
         File.WriteAllText(Path.Combine(folder, "a.tmp"), "0123456789")
@@ -130,12 +130,12 @@ Public Class ServiceTests
         Assert.True(File.Exists(Path.Combine(shader, "c.tmp")))
     End Sub
 
-    <Fact> Public Sub S3_FormatSizeUsesStepsOf1024()
+    <Fact> Public Sub FormatSizeUsesStepsOf1024()
         Assert.Equal({"0 B", "1023 B", "1.5 KB", "-3 GB"}, {0L, 1023L, 1536L, -3221225472L}.Select(Function(n) DiskCleaner.FormatSize(n)))
     End Sub
 
-    ''' <summary>S4: an error report is posted to the report address.</summary>
-    <Fact> Public Sub S4_SendReportPostsToTheReportAddress()
+    ''' <summary>An error report is posted to the report address.</summary>
+    <Fact> Public Sub SendReportPostsToTheReportAddress()
         Dim server As New Net.HttpListener()
         server.Prefixes.Add("http://localhost:5080/")
         server.Start()

@@ -2,10 +2,10 @@ Imports Tests001
 Imports Xunit
 
 Namespace JustABitFaster.Tests
-''' <summary>The main window's SMART preferences (M9): its test e-mail, sent to the tests' mail server.</summary>
+''' <summary>The main window's SMART preferences: its test e-mail, sent to the tests' mail server.</summary>
 Public Class SmartTests
-    ''' <summary>M9: an empty mail field, a send to the mail server and a refused login each give their message.</summary>
-    <Fact> Public Sub M9_TestEmailReportsEachOutcome()
+    ''' <summary>An empty mail field, a send to the mail server and a refused login each give their message.</summary>
+    <Fact> Public Sub TestEmailReportsEachOutcome()
         Using smtp As New LocalSmtp()
             Gui.Run(Sub(shown)
                         For Each password In {"", "secret", "wrong"}
