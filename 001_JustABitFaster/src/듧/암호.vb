@@ -9,14 +9,14 @@ Public NotInheritable Class 암호
     Private 키문자열 As String = 운영자.환경변수.듐뒜
 
     Public Function 키해시(문자열 As String) As Byte()
-        Return MD5해시기.ComputeHash(System.Text.ASCIIEncoding.ASCII.GetBytes(문자열))
+        Return MD5해시기.ComputeHash(Encoding.ASCII.GetBytes(문자열))
     End Function
 
     Public Function 암호화(문자열 As String) As String
         If 문자열.Length = 0 Then Return 운영자.환경변수.듐듂
         삼중DES.Key = 키해시(키문자열)
         삼중DES.Mode = CipherMode.ECB '블럭사이퍼 운영방식 설정 ECB,CBC,CFB,CTR,OFB
-        Dim 바이트 As Byte() = System.Text.UTF8Encoding.ASCII.GetBytes(문자열)
+        Dim 바이트 As Byte() = Encoding.ASCII.GetBytes(문자열)
         Return Convert.ToBase64String(삼중DES.CreateEncryptor().TransformFinalBlock(바이트, 0, 바이트.Length))
     End Function
 
@@ -26,7 +26,7 @@ Public NotInheritable Class 암호
             삼중DES.Key = 키해시(키문자열)
             삼중DES.Mode = CipherMode.ECB '블럭사이퍼 운영방식 설정 ECB,CBC,CFB,CTR,OFB
             Dim 바이트 As Byte() = System.Convert.FromBase64String(문자열)
-            Return System.Text.UTF8Encoding.ASCII.GetString(삼중DES.CreateDecryptor().TransformFinalBlock(바이트, 0, 바이트.Length))
+            Return Encoding.ASCII.GetString(삼중DES.CreateDecryptor().TransformFinalBlock(바이트, 0, 바이트.Length))
         Catch 오류 As Exception
             Return False
         End Try
@@ -35,7 +35,7 @@ Public NotInheritable Class 암호
     Public Function MD5문자열(문자열 As String) As String
         Dim 결과 As System.Text.StringBuilder
         Using 해시 As MD5 = System.Security.Cryptography.MD5.Create
-            Dim 바이트 As Byte() = 해시.ComputeHash(System.Text.UTF8Encoding.UTF8.GetBytes(문자열))
+            Dim 바이트 As Byte() = 해시.ComputeHash(Encoding.UTF8.GetBytes(문자열))
             결과 = New System.Text.StringBuilder()
             For 인덱스 = 0 To 바이트.Length - 1
                 결과.Append(바이트(인덱스).ToString(운영자.환경변수.듐딀))
