@@ -136,7 +136,6 @@ Public Class InstancesWatcherForm
                 toast.AlertIcon = FontAwesome.Sharp.IconChar.Exclamation
                 toast.AlertIconColor = Color.FromArgb(255, 128, 0)
                 toast.Height = 251
-                Exit Select
             Case "ShowInstancesWachterForm"
                 toast.TitleText = My.Resources.ResourceManager.GetString("ShowInstancesWachterForm", New Globalization.CultureInfo(Lang))
                 toast.AlertIcon = FontAwesome.Sharp.IconChar.Exclamation
@@ -144,7 +143,6 @@ Public Class InstancesWatcherForm
                 toast.DismissTimeoutSeconds = -1
                 toast.ShowRunButton = True
                 toast.Height = 304
-                Exit Select
         End Select
 
         ' Message is a resource key, and Parameters fill its {0}, {1} placeholders in order. A
