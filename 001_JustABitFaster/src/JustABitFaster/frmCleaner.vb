@@ -139,8 +139,8 @@ Public Class frmCleaner
 #Region "Preferences"
 
     Private Sub btnPreferences_Click(sender As Object, e As EventArgs) Handles btnPreferences.Click
-        Using frmsearch As New frmCleanerPreferences
-            frmsearch.ShowDialog(Me)
+        Using frmPreferences As New frmCleanerPreferences
+            frmPreferences.ShowDialog(Me)
         End Using
         ' As for a clean, both stay disabled through the rescan.
         btnSwipe.Enabled = False

@@ -94,8 +94,8 @@ Public Class InstancesWatcherForm
                                                                        If y.Message = "JinxBot is running." Then Return
                                                                        If y.Message.Trim.Length = 0 Then Return
 
-                                                                       Dim msgFromNotifier As JsonMessage = JsonConvert.DeserializeObject(Of JsonMessage)(y.Message)
-                                                                       ShowToast(msgFromNotifier)
+                                                                       Dim message As JsonMessage = JsonConvert.DeserializeObject(Of JsonMessage)(y.Message)
+                                                                       ShowToast(message)
                                                                        ' ShowToast blocks until the toast closes, so the
                                                                        ' message is recorded only afterwards.
                                                                        _receivedMessages.Add(y.Message)
@@ -124,12 +124,12 @@ Public Class InstancesWatcherForm
         _processes.Dispose()
     End Sub
 
-    Private Sub ShowToast(msgFromNotifier As JsonMessage)
+    Private Sub ShowToast(message As JsonMessage)
         Dim toast As New JustABitFaster.Notifications.Toast()
 
         ' Unknown commands keep the toast's defaults. Height is set here because Load positions
         ' the toast from its height.
-        Select Case msgFromNotifier.Command
+        Select Case message.Command
             Case "HighCPU"
                 toast.TitleText = My.Resources.ResourceManager.GetString("JustABitFaster_HighCPUMessageTitle", New Globalization.CultureInfo(Lang))
                 toast.DismissTimeoutSeconds = 30
@@ -147,11 +147,11 @@ Public Class InstancesWatcherForm
 
         ' Message is a resource key, and Parameters fill its {0}, {1} placeholders in order. A
         ' missing key yields Nothing, which String.Format rejects.
-        If msgFromNotifier.Parameters IsNot Nothing AndAlso msgFromNotifier.Parameters.Count > 0 Then
-            toast.BodyText = String.Format(My.Resources.ResourceManager.GetString(msgFromNotifier.Message, New Globalization.CultureInfo(Lang)),
-                                           msgFromNotifier.Parameters.ToArray())
+        If message.Parameters IsNot Nothing AndAlso message.Parameters.Count > 0 Then
+            toast.BodyText = String.Format(My.Resources.ResourceManager.GetString(message.Message, New Globalization.CultureInfo(Lang)),
+                                           message.Parameters.ToArray())
         Else
-            toast.BodyText = My.Resources.ResourceManager.GetString(msgFromNotifier.Message,
+            toast.BodyText = My.Resources.ResourceManager.GetString(message.Message,
                                                New Globalization.CultureInfo(Lang))
         End If
         ' Queued onto the UI thread, because this may run on a watcher thread. It must be queued
