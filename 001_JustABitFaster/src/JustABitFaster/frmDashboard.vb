@@ -76,7 +76,7 @@ Public Class frmDashboard
                 Dim CompInfo As New Microsoft.VisualBasic.Devices.ComputerInfo
                 TotalMemVar = CompInfo.TotalPhysicalMemory
                 ' Used memory is total physical memory minus available physical memory, in bytes.
-                UsedMemVar = CompInfo.TotalPhysicalMemory - CompInfo.AvailablePhysicalMemory
+                UsedMemVar = TotalMemVar - CompInfo.AvailablePhysicalMemory
                 Values.TotalMemory = JustABitFaster.Service.DiskCleaner.FormatSize(UsedMemVar) & a.m.듄뒯() & JustABitFaster.Service.DiskCleaner.FormatSize(TotalMemVar)
                 ' For example, 4 GB used of 16 GB gives 25. Math.Round rounds halves to even, so
                 ' 37.5 shows as 38.
